@@ -1,0 +1,40 @@
+Imports System.Data.SqlClient
+
+Namespace Fin
+'** Fin_BalanceAdjustByMember
+'** 描述:用作表名的定义
+Public Class BalanceAdjustByMember
+    '关键标识
+    Public Const id As String = "id"
+    Public Const ChuZhiID As String = "ChuZhiID"
+    Public Const MemberID As String = "MemberID"
+    Public Const MemberType As String = "MemberType"
+    Public Const [Date] As String = "Date"
+    Public Const Cause As String = "Cause"
+    Public Const Money As String = "Money"
+    Public Const SubjectID As String = "SubjectID"
+    Public Const SubCompanyID As String = "SubCompanyID"
+    Public Const Recorder As String = "Recorder"
+    Public Const Remark As String = "Remark"
+    '返回表名或查询字符串的方法
+    Public Shared Function SelectString() As String
+        SelectString = "select * from Fin_BalanceAdjustByMember"
+    End Function
+
+    Public Shared Function SelectString(ByVal colstring As String) As String
+        SelectString = "select " & colstring & " from Fin_BalanceAdjustByMember"
+    End Function
+
+    Public Shared Function UpdateString() As String
+        UpdateString = "update Fin_BalanceAdjustByMember set "
+    End Function
+
+    Public Shared Function DeleteString() As String
+        DeleteString = "delete from Fin_BalanceAdjustByMember"
+    End Function
+
+    Public Shared Shadows Function ToString() As String
+        ToString = "Fin_BalanceAdjustByMember"
+    End Function
+End Class
+End Namespace

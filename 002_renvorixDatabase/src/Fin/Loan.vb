@@ -1,0 +1,41 @@
+Imports System.Data.SqlClient
+
+Namespace Fin
+'** Fin_Loan
+'** 描述:用作表名的定义
+Public Class Loan
+    '关键标识
+    Public Const id As String = "id"
+    Public Const BillCode As String = "BillCode"        '单据编号
+    Public Const [Date] As String = "Date"              '日期
+    Public Const Loaner As String = "Loaner"
+    Public Const Money As String = "Money"
+    Public Const AccountID As String = "AccountID"
+    Public Const SubCompanyID As String = "SubCompanyID"
+    Public Const SubjectID As String = "SubjectID"      '科目
+    Public Const Remark As String = "Remark"
+    Public Const Recorder As String = "Recorder"        '记录人
+    Public Const Auditing As String = "Auditing"        '-1：作废、0：记录、1：复核
+    Public Const isIn As String = "isIn"                '是否入账
+    '返回表名或查询字符串的方法
+    Public Shared Function SelectString() As String
+        SelectString = "select * from Fin_Loan"
+    End Function
+
+    Public Shared Function SelectString(ByVal colstring As String) As String
+        SelectString = "select " & colstring & " from Fin_Loan"
+    End Function
+
+    Public Shared Function UpdateString() As String
+        UpdateString = "update Fin_Loan set "
+    End Function
+
+    Public Shared Function DeleteString() As String
+        DeleteString = "delete from Fin_Loan"
+    End Function
+
+    Public Shared Shadows Function ToString() As String
+        ToString = "Fin_Loan"
+    End Function
+End Class
+End Namespace

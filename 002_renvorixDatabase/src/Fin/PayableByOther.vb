@@ -1,0 +1,39 @@
+Imports System.Data.SqlClient
+
+Namespace Fin
+'** Fin_PayableByOther
+'** 描述:用作表名的定义
+Public Class PayableByOther
+    '关键标识
+    Public Const id As String = "id"
+    Public Const [Date] As String = "Date"          '日期
+    Public Const BillCode As String = "BillCode"            '单据编号
+    Public Const Money As String = "Money"          '付款金额
+    Public Const SupplierID As String = "SupplierID"     '供应商
+    Public Const Cause As String = "Cause"          '付款原因
+    Public Const Recorder As String = "Recorder"    '记录人
+    Public Const SubCompanyID As String = "SubCompanyID"         '付款公司
+    Public Const Auditing As String = "Auditing"    '-1：作废，0：记录，1：复核
+    Public Const PrintTimes As String = "PrintTimes"    '记录打印次数
+    '返回表名或查询字符串的方法
+    Public Shared Function SelectString() As String
+        SelectString = "select * from Fin_PayableByOther"
+    End Function
+
+    Public Shared Function SelectString(ByVal colstring As String) As String
+        SelectString = "select " & colstring & " from Fin_PayableByOther"
+    End Function
+
+    Public Shared Function UpdateString() As String
+        UpdateString = "update Fin_PayableByOther set "
+    End Function
+
+    Public Shared Function DeleteString() As String
+        DeleteString = "delete from Fin_PayableByOther"
+    End Function
+
+    Public Shared Shadows Function ToString() As String
+        ToString = "Fin_PayableByOther"
+    End Function
+End Class
+End Namespace

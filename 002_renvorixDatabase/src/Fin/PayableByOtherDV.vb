@@ -1,0 +1,40 @@
+Namespace Fin
+''' <summary>
+''' Column names for view Fin_PayableByOtherDV; each must equal the view's column name.
+''' </summary>
+Public Class PayableByOtherDV
+#Region " 列名 "
+    Public Const id            As String = "id"
+    ''' <summary>
+    ''' Bracketed as Date is a keyword.
+    ''' </summary>
+    Public Const [Date]        As String = "Date"
+    Public Const BillCode      As String = "BillCode"
+    Public Const Money         As String = "Money"
+    Public Const SupplierID    As String = "SupplierID"
+    Public Const Cause         As String = "Cause"
+    Public Const Recorder      As String = "Recorder"
+    Public Const SubCompanyID  As String = "SubCompanyID"
+    Public Const Auditing      As String = "Auditing"
+    Public Const PrintTimes    As String = "PrintTimes"
+    Public Const SubCompany    As String = "SubCompany"
+    Public Const SupplierName  As String = "SupplierName"
+#End Region
+
+    Public Overloads Shared Function ToString() As String
+        Return "Fin_PayableByOtherDV"
+    End Function
+
+    Public Overloads Shared Function SelectString() As String
+        Return "select * from Fin_PayableByOtherDV"
+    End Function
+
+    ''' <summary>
+    ''' "SupplierName, Money" gives "select SupplierName, Money from Fin_PayableByOtherDV"; an empty
+    ''' list leaves no columns.
+    ''' </summary>
+    Public Overloads Shared Function SelectString(ByVal colstring As String) As String
+        Return "select " + colstring + " from Fin_PayableByOtherDV"
+    End Function
+End Class
+End Namespace

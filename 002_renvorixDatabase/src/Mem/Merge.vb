@@ -1,0 +1,20 @@
+Namespace Mem
+''' <summary>
+''' 会员合并
+''' </summary>
+Public Class Merge
+	Public Overloads Shared Function Exec(ByVal srcMemberID As Long, ByVal destMemberID As Long, ByVal CurOperator As String) As ReturnResult
+		If CurOperator.GetType().Name = "String" Then CurOperator = Replace(CurOperator, "'", "''")
+Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Mem_Merge " & srcMemberID & "," & destMemberID & ",'" & CurOperator & "'")
+		Return result
+	End Function
+	Public Overloads Shared Function GetExecString(ByVal srcMemberID As Long, ByVal destMemberID As Long, ByVal CurOperator As String) As String
+		If CurOperator.GetType().Name = "String" Then CurOperator = Replace(CurOperator, "'", "''")
+Return "Mem_Merge " & srcMemberID & "," & destMemberID & ",'" & CurOperator & "'"
+	End Function
+
+	Public Shared Shadows Function ToString() As String
+		Return "Mem_Merge"
+	End Function
+End Class
+End Namespace

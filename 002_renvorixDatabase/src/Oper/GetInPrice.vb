@@ -1,0 +1,15 @@
+Namespace Oper
+Public Class GetInPrice
+	Public Overloads Shared Function Exec(ByVal ProductID As Long, ByVal SubCompanyID As Long, ByVal SupplierID As Long) As ReturnResult
+Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Oper_GetInPrice " & ProductID & "," & SubCompanyID & "," & SupplierID & "")
+		Return result
+	End Function
+	Public Overloads Shared Function GetExecString(ByVal ProductID As Long, ByVal SubCompanyID As Long, ByVal SupplierID As Long) As String
+Return "Oper_GetInPrice " & ProductID & "," & SubCompanyID & "," & SupplierID & ""
+	End Function
+
+	Public Shared Shadows Function ToString() As String
+		Return "Oper_GetInPrice"
+	End Function
+End Class
+End Namespace

@@ -1,0 +1,17 @@
+Namespace Oper
+Public Class InByDay
+	Public Overloads Shared Function Exec(ByVal Year As Integer, ByVal Month As Integer, ByVal WhereString As String) As ReturnResult
+		If WhereString.GetType().Name = "String" Then WhereString = Replace(WhereString, "'", "''")
+Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Oper_InByDay " & Year & "," & Month & ",'" & WhereString & "'")
+		Return result
+	End Function
+	Public Overloads Shared Function GetExecString(ByVal Year As Integer, ByVal Month As Integer, ByVal WhereString As String) As String
+		If WhereString.GetType().Name = "String" Then WhereString = Replace(WhereString, "'", "''")
+Return "Oper_InByDay " & Year & "," & Month & ",'" & WhereString & "'"
+	End Function
+
+	Public Shared Shadows Function ToString() As String
+		Return "Oper_InByDay"
+	End Function
+End Class
+End Namespace

@@ -1,0 +1,59 @@
+Namespace Sta
+	''' <summary>
+	''' 统计收付报表清单
+	''' </summary>
+	Public Class GatheringPaymentList
+		''' <summary>
+		''' 执行统计收付报表清单
+		''' </summary>
+		''' <param name="WhereString">查询语句</param>
+		''' <param name="KeyName">资料主键</param>
+		''' <param name="PageIndexStr">页面索引</param>
+		''' <param name="PageSizeStr">页面大小</param>
+		''' <returns>返回结果类型[ReturnResult]</returns>
+		''' <remarks>[统计]统计收付报表清单</remarks>
+		Public Shared Function Exec(ByVal WhereString As String, _
+			ByVal KeyName As String, _
+			ByVal PageIndexStr As String, _
+			ByVal PageSizeStr As String) As ReturnResult
+
+			If WhereString.GetType.Name = "String" Then WhereString = Replace(WhereString, "'", "''")
+			If KeyName.GetType.Name = "String" Then KeyName = Replace(KeyName, "'", "''")
+			If PageIndexStr.GetType.Name = "String" Then PageIndexStr = Replace(PageIndexStr, "'", "''")
+			If PageSizeStr.GetType.Name = "String" Then PageSizeStr = Replace(PageSizeStr, "'", "''")
+			Return My.MyDB.GetDataOption.ExecuteSQL("Sta_GatheringPaymentList '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
+		End Function
+
+		''' <summary>
+		''' 获取执行字符串
+		''' </summary>
+		''' <param name="WhereString">查询语句</param>
+		''' <param name="KeyName">资料主键</param>
+		''' <param name="PageIndexStr">页面索引</param>
+		''' <param name="PageSizeStr">页面大小</param>
+		''' <returns>返回执行字符串</returns>
+		''' <remarks>[统计]统计收付报表清单</remarks>
+		Public Shared Function GetExecString(ByVal WhereString As String, _
+			ByVal KeyName As String, _
+			ByVal PageIndexStr As String, _
+			ByVal PageSizeStr As String) As String
+
+			If WhereString.GetType.Name = "String" Then WhereString = Replace(WhereString, "'", "''")
+			If KeyName.GetType.Name = "String" Then KeyName = Replace(KeyName, "'", "''")
+			If PageIndexStr.GetType.Name = "String" Then PageIndexStr = Replace(PageIndexStr, "'", "''")
+			If PageSizeStr.GetType.Name = "String" Then PageSizeStr = Replace(PageSizeStr, "'", "''")
+			Return "Sta_GatheringPaymentList '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'"
+		End Function
+
+		''' <summary>
+		''' 程序名称
+		''' </summary>
+		''' <returns>
+		''' <para>返回程序名称</para>
+		''' </returns>
+		''' <remarks>[统计]统计收付报表清单</remarks>
+		Public Overloads Shared Function ToString() As String
+			Return "Sta_GatheringPaymentList"
+		End Function
+	End Class
+End Namespace

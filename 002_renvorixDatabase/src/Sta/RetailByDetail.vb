@@ -1,0 +1,39 @@
+Namespace Sta
+Public Class RetailByDetail
+    Public Shared Function Exec(ByVal WhereString As String, ByVal KeyName As String, ByVal PageIndexStr As String, ByVal PageSizeStr As String) As renvorix.DataOption.ReturnResult
+        Dim sRT As renvorix.DataOption.ReturnResult
+        If WhereString.GetType.Name = "String" Then
+            WhereString = Replace(WhereString, "'", "''")
+        End If
+        If KeyName.GetType.Name = "String" Then
+            KeyName = Replace(KeyName, "'", "''")
+        End If
+        If PageIndexStr.GetType.Name = "String" Then
+            PageIndexStr = Replace(PageIndexStr, "'", "''")
+        End If
+        If PageSizeStr.GetType.Name = "String" Then
+            PageSizeStr = Replace(PageSizeStr, "'", "''")
+        End If
+        sRT = My.MyDB.GetDataOption.ExecuteSQL("Sta_RetailByDetail '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
+        Return sRT
+    End Function
+    Public Shared Function GetExecString(ByVal WhereString As String, ByVal KeyName As String, ByVal PageIndexStr As String, ByVal PageSizeStr As String) As String
+        If WhereString.GetType.Name = "String" Then
+            WhereString = Replace(WhereString, "'", "''")
+        End If
+        If KeyName.GetType.Name = "String" Then
+            KeyName = Replace(KeyName, "'", "''")
+        End If
+        If PageIndexStr.GetType.Name = "String" Then
+            PageIndexStr = Replace(PageIndexStr, "'", "''")
+        End If
+        If PageSizeStr.GetType.Name = "String" Then
+            PageSizeStr = Replace(PageSizeStr, "'", "''")
+        End If
+        Return "Sta_RetailByDetail '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'"
+    End Function
+    Public Shared Shadows Function ToString() As String
+        Return "Sta_RetailByDetail"
+    End Function
+End Class
+End Namespace

@@ -1,0 +1,25 @@
+Namespace Sta
+Public Class StockByAllStoreRoom
+	'@ WhereString       String
+	'@ KeyName           String
+	'@ PageIndexStr      String
+	'@ PageSizeStr       String
+	Shared Function Exec(ByVal WhereString As String, ByVal KeyName As String, ByVal PageIndexStr As String, ByVal PageSizeStr As String) As ReturnResult
+		If WhereString.GetType.Name = "String" Then WhereString = Replace(WhereString, "'", "''")
+		If KeyName.GetType.Name = "String" Then KeyName = Replace(KeyName, "'", "''")
+		If PageIndexStr.GetType.Name = "String" Then PageIndexStr = Replace(PageIndexStr, "'", "''")
+		If PageSizeStr.GetType.Name = "String" Then PageSizeStr = Replace(PageSizeStr, "'", "''")
+		Return My.MyDB.GetDataOption().ExecuteSQL("Sta_StockByAllStoreRoom '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
+	End Function
+	Shared Function GetExecString(ByVal WhereString As String, ByVal KeyName As String, ByVal PageIndexStr As String, ByVal PageSizeStr As String) As String
+		If WhereString.GetType.Name = "String" Then WhereString = Replace(WhereString, "'", "''")
+		If KeyName.GetType.Name = "String" Then KeyName = Replace(KeyName, "'", "''")
+		If PageIndexStr.GetType.Name = "String" Then PageIndexStr = Replace(PageIndexStr, "'", "''")
+		If PageSizeStr.GetType.Name = "String" Then PageSizeStr = Replace(PageSizeStr, "'", "''")
+		Return "Sta_StockByAllStoreRoom '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'"
+	End Function
+	Shared Shadows Function ToString() As String
+		Return "Sta_StockByAllStoreRoom"
+	End Function
+End Class
+End Namespace
