@@ -268,7 +268,7 @@ Public Class AppConfig
             ' no columns itself and relies on this schema to rebuild name, Group, key and value.
             ParameterDT.WriteXml(ms, XmlWriteMode.WriteSchema)
             compressedData = Compress(ms.ToArray())
-            File.WriteAllBytes(xmlFileName, compressedData)
+            File.WriteAllBytes(fn, compressedData)
             ' Reloading rebuilds ParameterDT from disk, so rows deleted before the save are gone
             ' and row order follows the file.
             LoadXML(fn, CurGroupName)

@@ -30,6 +30,11 @@ Public Class RSAXML
         End Set
     End Property
 #Region "创建实例和初始化"
+    Shared Sub New()
+        ' Mono's CryptoConfig has no entry for the AES-256 URL that EncryptedXml encrypts with, so
+        ' DecryptDocument would find no symmetric algorithm.
+        CryptoConfig.AddAlgorithm(GetType(RijndaelManaged), EncryptedXml.XmlEncAES256Url)
+    End Sub
     ''' <summary>
     ''' Works on the byte buffer instead of a file; Save then writes back into xmldocbyte.
     ''' </summary>
