@@ -1,7 +1,7 @@
 Namespace Sta
 Public Class ProductSaleByClient2
-    Public Shared Function Exec(ByVal XSTJ As String, ByVal CPTJ As String, ByVal KHTJ As String, ByVal KeyName As String) As renvorix.DataOption.ReturnResult
-        Dim sRT As renvorix.DataOption.ReturnResult
+    Public Shared Function Exec(ByVal XSTJ As String, ByVal CPTJ As String, ByVal KHTJ As String, ByVal KeyName As String) As renvorix.ReturnResult
+        Dim sRT As renvorix.ReturnResult
         If XSTJ.GetType.Name = "String" Then
             XSTJ = Replace(XSTJ, "'", "''")
         End If

@@ -1,7 +1,7 @@
 Namespace Sta
 Public Class SaleGainByBill
-    Public Shared Function Exec(ByVal WhereString As String, ByVal SaleForm As String, ByVal CBHSFS As String, ByVal KeyName As String, ByVal PageIndexStr As String, ByVal PageSizeStr As String) As renvorix.DataOption.ReturnResult
-        Dim sRT As renvorix.DataOption.ReturnResult
+    Public Shared Function Exec(ByVal WhereString As String, ByVal SaleForm As String, ByVal CBHSFS As String, ByVal KeyName As String, ByVal PageIndexStr As String, ByVal PageSizeStr As String) As renvorix.ReturnResult
+        Dim sRT As renvorix.ReturnResult
         If WhereString.GetType.Name = "String" Then
             WhereString = Replace(WhereString, "'", "''")
         End If
