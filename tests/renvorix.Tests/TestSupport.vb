@@ -36,17 +36,22 @@ Public Module TestSupport
     Public Function Answer(ByVal action As Action, ByVal ParamArray steps() As Action(Of Form)) As List(Of String)
         Dim texts As New List(Of String)
         Dim queue As New Queue(Of Action(Of Form))(steps)
+        Dim handled As New HashSet(Of Form)
         Dim t As New Timer With {.Interval = 150}
         AddHandler t.Tick, Sub()
                                Dim top As Form = Nothing
                                For Each f As Form In Application.OpenForms
                                    If f.Modal AndAlso f.Visible Then top = f
                                Next
-                               If top Is Nothing OrElse queue.Count = 0 Then Return
-                               t.Stop()
+                               If top Is Nothing OrElse queue.Count = 0 OrElse handled.Contains(top) Then Return
+                               handled.Add(top)
                                If top.Name = "FrmMsgBox" Then texts.Add(top.Controls.Find("Label1", True)(0).Text)
-                               queue.Dequeue()(top)
-                               t.Start()
+                               ' Run outside the tick, so the timer still ticks for a window the step opens.
+                               Dim stepNow As Action(Of Form) = queue.Dequeue()
+                               top.BeginInvoke(New MethodInvoker(Sub()
+                                                                     stepNow(top)
+                                                                     handled.Remove(top)
+                                                                 End Sub))
                            End Sub
         t.Start()
         Try
