@@ -53,6 +53,9 @@ Public Class ServiceTests
         Dim host As New svc_ExecSqlScript_Service
         Dim onStart = GetType(svc_ExecSqlScript_Service).GetMethod("OnStart", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Dim onStop = GetType(svc_ExecSqlScript_Service).GetMethod("OnStop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        ' The timer's run creates a control on a pool thread; under Mono that would leave the thread
+        ' with a WinForms synchronization context that later web requests of this test process hang on.
+        WindowsFormsSynchronizationContext.AutoInstall = False
         onStart.Invoke(host, {New String() {}})
         Assert.Equal("svc_ExecSqlScript", host.ServiceName)
         Assert.False(IO.File.Exists(oldLog))
@@ -63,6 +66,7 @@ Public Class ServiceTests
         Loop
         Threading.Thread.Sleep(11000)
         onStop.Invoke(host, Nothing)
+        WindowsFormsSynchronizationContext.AutoInstall = True
         Assert.Equal(1, Runs())
         Assert.Contains("脚本执行成功！", IO.File.ReadAllText(TodayLog))
     End Sub
