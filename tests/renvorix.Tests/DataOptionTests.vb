@@ -16,6 +16,9 @@ Public Class DataOptionTests
         Assert.Equal({"Pen", "Ink"}, r.DT.Rows.Cast(Of DataRow).Select(Function(x) x("name")).ToArray())
         r = dp.ExecuteSQL("select * from no_such_table")
         Assert.Contains("no_such_table", r.Message)
+        dp.ConnectionParameter.ServerAddress = "nosuchdsn"
+        Assert.Contains("not found", dp.ExecuteSQL("select 1").Message)
+        dp.ConnectionParameter.ServerAddress = DsnName
         dp.CancelExecuteSQL()
         Dim copy As SuperOption = dp.ToDataOption()
         Assert.Equal(SuperOption.DatabaseTypes.DSN, copy.DatabaseType)

@@ -46,6 +46,7 @@ Public Class SuperOption
 
     Private Sub ConnectionParameterChanged()
         t_SqlConnection = Nothing
+        t_OdbcConnection = Nothing
     End Sub
 
     Private t_CommandTimeout As Int16 = 30
