@@ -28,7 +28,7 @@ Public Class AppConfig
     End Function
     Private Function LoadXML(ByVal fn As String, ByVal GroupName As String) As String
         Try
-            If Not Directory.Exists(Path.GetDirectoryName(fn)) Then Directory.CreateDirectory(Path.GetDirectoryName(fn))
+            If Not Directory.Exists(Path.GetDirectoryName(Path.GetFullPath(fn))) Then Directory.CreateDirectory(Path.GetDirectoryName(Path.GetFullPath(fn)))
             CurGroupName = GroupName
             xmlFileName = fn
             ParameterDT = New DataTable
@@ -172,7 +172,8 @@ Public Class AppConfig
     End Sub
     Public Sub Refresh()
         ' Reloads from disk and discards unsaved changes.
-        LoadXML(xmlFileName, CurGroupName)
+        Dim restr As String = LoadXML(xmlFileName, CurGroupName)
+        If restr <> "Success" Then My.MyDB.MsgBoxErr(restr)
     End Sub
     Public ReadOnly Property Count() As Integer
         Get

@@ -213,6 +213,7 @@ Public Class ComboBox
         If m.Msg = &HF OrElse m.Msg = &H133 Then
             g = Me.CreateGraphics()
             g.DrawRectangle(System.Drawing.Pens.Black, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            g.Dispose()
         End If
     End Sub
 

@@ -112,6 +112,7 @@ Public Class FrmTemplet
                         TitleImage.Width = 55
                         TitleImage.Dock = DockStyle.Left
                         TitleImage.SizeMode = PictureBoxSizeMode.CenterImage
+                        TitleImage.Image = Me.Icon.ToBitmap()
                         AddHandler TitleImage.MouseDown, AddressOf TitleImage_MouseDown
                         ToolBarPanel.Controls.Add(TitleImage)
                     End If
@@ -125,6 +126,7 @@ Public Class FrmTemplet
             Else
                 If Not ToolBarPanel Is Nothing Then
                     Me.Controls.Remove(ToolBarPanel)
+                    ToolBarPanel.Dispose()
                     ToolBarPanel = Nothing
                     TitleLabel = Nothing
                 End If

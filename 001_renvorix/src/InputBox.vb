@@ -198,8 +198,10 @@ Public Class InputBox
         ' ReturnValue is set only on OK. After a cancel it keeps whatever value it held before.
         If Frm.ShowDialog = DialogResult.OK Then
             ReturnValue = Frm.TextBox1.Text
+            Frm.Dispose()
             Return DialogResult.OK
         End If
+        Frm.Dispose()
         ' Any result other than OK, closing from the title bar included, is reported as Cancel.
         Return DialogResult.Cancel
     End Function

@@ -40,7 +40,12 @@ Public Class RSAXML
     ''' </summary>
     Public Sub New(ByVal xmlbyte As Byte())
         xmldocbyte = xmlbyte
-        LoadXML("", "appSettings")
+        Dim msg As String = LoadXML("", "appSettings")
+        If msg <> "Success" Then
+            My.MyDB.MsgBoxErr(msg)
+            xmldocbyte = New Byte() {}
+            LoadXML("", "appSettings")
+        End If
     End Sub
     Public Sub New(ByVal fn As String)
         '这个重载用于存放参数,如果文件不存在,就创建一个空的文件
@@ -160,8 +165,8 @@ Public Class RSAXML
     ''' </summary>
     Private Sub CreatBlankXML(ByVal fn As String)
         Try
-            If System.IO.Directory.Exists(Path.GetDirectoryName(fn)) = False Then
-                System.IO.Directory.CreateDirectory(Path.GetDirectoryName(fn))
+            If System.IO.Directory.Exists(Path.GetDirectoryName(Path.GetFullPath(fn))) = False Then
+                System.IO.Directory.CreateDirectory(Path.GetDirectoryName(Path.GetFullPath(fn)))
             End If
             Dim fsb As New StringBuilder
             fsb.AppendLine("<?xml version=""1.0"" encoding=""utf-8""?>")

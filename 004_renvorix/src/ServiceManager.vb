@@ -91,6 +91,7 @@ Public Class ServiceManager
                 ' so the text must stay allocated until this call returns.
                 Dim bRet As Boolean = ChangeServiceConfig2(scvHandle, 1, desc)
                 Marshal.FreeHGlobal(desc.description)
+                CloseServiceHandle(scvHandle)
                 CloseServiceHandle(scHandle)
             Else
                 Return "服务管理器不存在！！"

@@ -74,6 +74,20 @@ Public Class ControlTests
             btn.Enabled = False
             Dim grey As Color = shot().GetPixel(12, 20)
             Assert.True(grey.R = grey.G AndAlso grey.G = grey.B, grey.ToString)
+            ' Without a NormalImage, a selected button that is then disabled greys its SelectedImage.
+            Dim paintErrors As New List(Of Exception)
+            Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) paintErrors.Add(e.Exception)
+            AddHandler Application.ThreadException, onError
+            btn.Enabled = True
+            style.NormalImage = Nothing
+            style.SelectedImage = img
+            btn.Selected = True
+            btn.Enabled = False
+            grey = shot().GetPixel(12, 20)
+            style.NormalImage = img
+            RemoveHandler Application.ThreadException, onError
+            Assert.Empty(paintErrors)
+            Assert.True(grey.R = grey.G AndAlso grey.G = grey.B AndAlso grey.R > 0, grey.ToString)
         End Using
     End Sub
 
@@ -119,6 +133,20 @@ Public Class ControlTests
             Assert.Equal("Ink", dt.Rows(1)("Name"))
             Assert.Equal(4.25D, dt.Rows(1)("Price"))
             Assert.Equal("first", dt.Rows(0)("Name"))
+
+            ' Fields still null in a new row take the edits as well.
+            Dim blank As DataRow = dt.Rows.Add(3L)
+            Dim qty As New DataOption.Binding(New TextBox With {.Text = "5"}) With {.DataSource = dt, .id = 3, .FieldsName = "Qty"}
+            Dim made As New DataOption.Binding(New DateTimePicker With {.Value = #2/3/2021#}) With {.DataSource = dt, .id = 3, .FieldsName = "Made"}
+            Dim price As New DataOption.Binding(New NumericUpDown With {.DecimalPlaces = 2, .Value = 4.25D}) With {.DataSource = dt, .id = 3, .FieldsName = "Price"}
+            Assert.Empty(Answer(Sub()
+                                    qty.WriteValue()
+                                    made.WriteValue()
+                                    price.WriteValue()
+                                End Sub))
+            Assert.Equal(5, blank("Qty"))
+            Assert.Equal(#2/3/2021#, blank("Made"))
+            Assert.Equal(4.25D, blank("Price"))
         End Using
     End Sub
 End Class

@@ -72,6 +72,9 @@ Public Class CoreServiceTests
         Dim bad As ReturnResult = Ws().ExecuteSQL("select * from ws_missing")
         Assert.Contains("ws_missing", bad.Message)
         Assert.Equal(DsnOption().ExecuteSQL("select * from ws_missing").Message, bad.Message)
+        Dim secure As DataOption.SuperOption = Ws()
+        secure.ConnectionParameter.ServerAddress = "https://erp.example/WebServices/CoreService.asmx"
+        Assert.Equal(secure.ConnectionParameter.ServerAddress, secure.WebServiceURL())
 
         Dim so As DataOption.SuperOption = Ws()
         so.CancelExecuteSQL()
@@ -87,6 +90,8 @@ Public Class CoreServiceTests
         Sql("create table ws_update (id int primary key, name varchar(20))")
         Try
             Dim t As DataTable = Table("ws_update", 1, "Ann")
+            Assert.Contains("ws_nothere", Ws().Update(t, "ws_nothere", "*"))
+            Assert.Equal(DataRowState.Added, t.Rows(0).RowState)
             Assert.Equal("Success", Ws().Update(t, "ws_update", "*"))
             Assert.Equal({"Ann"}, Names(Sql("select name from ws_update").DT))
         Finally

@@ -21,6 +21,7 @@ Public Class DatabaseTests
         Dim execString As String = renvorix.Database.Sta.RetailByBill.GetExecString("name='O'Neil'", "k", "1", "20")
         Assert.Equal("Sta_RetailByBill 'name=''O''Neil''','k','1','20'", execString)
         Assert.Equal("Mem_Merge 1,2,'op'", renvorix.Database.Mem.Merge.GetExecString(1, 2, "op"))
+        Assert.Equal("Oper_ProductClipboardRecordAdd 1,2,3,4,5,'',''", renvorix.Database.Oper.ProductClipboardRecordAdd.GetExecString(1, 2, 3, 4, 5, Nothing, Nothing))
 
         ' A web service data option whose server records the SQL it is sent and answers with a message.
         Dim listener As New Net.HttpListener

@@ -67,6 +67,23 @@ Public Class SettingsTests
         Dim two As New AppConfig(IO.Path.Combine(d, "two.xmcfg"))
         Assert.Equal("v", two("k"))
         Assert.False(IO.File.Exists(IO.Path.Combine(d, "one.xmcfg")))
+
+        ' A bare file name lives in the current folder.
+        Dim before As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = d
+        Try
+            Assert.Empty(Answer(Sub()
+                                    Dim bare As New AppConfig("bare.xmcfg")
+                                    bare("k") = "b"
+                                    Assert.Equal("Success", bare.Save())
+                                    Dim bareXml As New RSAXML("bare.xml")
+                                    Assert.Equal("Success", bareXml.Save())
+                                End Sub))
+            Assert.Equal("b", New AppConfig(IO.Path.Combine(d, "bare.xmcfg")).Item("k"))
+            Assert.True(IO.File.Exists(IO.Path.Combine(d, "bare.xml")))
+        Finally
+            Environment.CurrentDirectory = before
+        End Try
     End Sub
 
     <Fact>

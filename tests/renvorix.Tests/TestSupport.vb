@@ -31,7 +31,8 @@ Public Module TestSupport
 
     ''' <summary>
     ''' Runs action; each modal window it opens is handed, topmost first, to the next step.
-    ''' Returns the texts of the message boxes met on the way (their Label1).
+    ''' Returns the texts of the message boxes met on the way (their Label1); once the steps
+    ''' are spent, a further message box is closed with its first button.
     ''' </summary>
     Public Function Answer(ByVal action As Action, ByVal ParamArray steps() As Action(Of Form)) As List(Of String)
         Dim texts As New List(Of String)
@@ -43,11 +44,11 @@ Public Module TestSupport
                                For Each f As Form In Application.OpenForms
                                    If f.Modal AndAlso f.Visible Then top = f
                                Next
-                               If top Is Nothing OrElse queue.Count = 0 OrElse handled.Contains(top) Then Return
+                               If top Is Nothing OrElse handled.Contains(top) OrElse (queue.Count = 0 AndAlso top.Name <> "FrmMsgBox") Then Return
                                handled.Add(top)
                                If top.Name = "FrmMsgBox" Then texts.Add(top.Controls.Find("Label1", True)(0).Text)
                                ' Run outside the tick, so the timer still ticks for a window the step opens.
-                               Dim stepNow As Action(Of Form) = queue.Dequeue()
+                               Dim stepNow As Action(Of Form) = If(queue.Count > 0, queue.Dequeue(), Click("Button1"))
                                top.BeginInvoke(New MethodInvoker(Sub()
                                                                      stepNow(top)
                                                                      handled.Remove(top)

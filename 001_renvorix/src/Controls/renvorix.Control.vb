@@ -164,6 +164,7 @@ Namespace Controls
                 Dim lgBrush As New System.Drawing.Drawing2D.LinearGradientBrush(rect, tbeginColor, tendColor, ts.PaintAngle)
                 lgBrush.InterpolationColors = colors
                 g.FillRectangle(lgBrush, rect)
+                lgBrush.Dispose()
             End If
 
 
@@ -194,14 +195,15 @@ Namespace Controls
                 If Me.Enabled Then
                     dimage = iimage
                 Else
-                    dimage = ts.NormalImage
+                    dimage = IIf(ts.NormalImage Is Nothing, iimage, ts.NormalImage)
                 End If
-                ' A disabled button always draws NormalImage in grey, overriding the choice above,
-                ' so the style then needs a NormalImage.
-                If Not Me.Enabled Then dimage = ConvertToGrayscale(ts.NormalImage)
+                ' A disabled button draws NormalImage in grey, or the image chosen above when the
+                ' style has no NormalImage.
+                If Not Me.Enabled Then dimage = ConvertToGrayscale(dimage)
                 ' The image sits at x=8, and its height is clipped to the control. With a height
                 ' of 30 and a 16-pixel image, y = (30-16+4)/2 = 9.
                 g.DrawImage(dimage, New Rectangle(8, CInt(((Me.Height - dimage.Height) + 4) / 2), dimage.Width, IIf((dimage.Height > Me.Height), Me.Height, dimage.Height)))
+                If Not Me.Enabled Then dimage.Dispose()
             End If
 
 
@@ -225,6 +227,9 @@ Namespace Controls
                 LinePen.Width = Me.BorderWidth.Bottom
                 g.DrawLine(LinePen, 0, Me.Height - LinePen.Width, Me.Width, Me.Height - LinePen.Width)
             End If
+            LinePen.Dispose()
+            If Me.Enabled Then titleBrush.Dispose()
+            g.Dispose()
         End Sub
 
 #End Region

@@ -163,7 +163,7 @@ Public Class Binding
                                 If FormatString <> "" Then
                                     Control.Text = Format(CInt(Control.Text), FormatString)
                                 End If
-                                If dv(0)(FieldsName) <> CInt(Control.Text) Then
+                                If IsDBNull(dv(0)(FieldsName)) OrElse dv(0)(FieldsName) <> CInt(Control.Text) Then
                                     dv(0)(FieldsName) = CInt(Control.Text)
                                 End If
                             Case "Int64"
@@ -171,7 +171,7 @@ Public Class Binding
                                 If FormatString <> "" Then
                                     Control.Text = Format(CLng(Control.Text), FormatString)
                                 End If
-                                If dv(0)(FieldsName) <> CLng(Control.Text) Then
+                                If IsDBNull(dv(0)(FieldsName)) OrElse dv(0)(FieldsName) <> CLng(Control.Text) Then
                                     dv(0)(FieldsName) = CLng(Control.Text)
                                 End If
                             Case "Decimal"
@@ -179,7 +179,7 @@ Public Class Binding
                                 If FormatString <> "" Then
                                     Control.Text = Format(CDec(Control.Text), FormatString)
                                 End If
-                                If dv(0)(FieldsName) <> CDec(Control.Text) Then
+                                If IsDBNull(dv(0)(FieldsName)) OrElse dv(0)(FieldsName) <> CDec(Control.Text) Then
                                     dv(0)(FieldsName) = CDec(Control.Text)
                                 End If
                             Case "Double"
@@ -187,7 +187,7 @@ Public Class Binding
                                 If FormatString <> "" Then
                                     Control.Text = Format(CDbl(Control.Text), FormatString)
                                 End If
-                                If dv(0)(FieldsName) <> CDbl(Control.Text) Then
+                                If IsDBNull(dv(0)(FieldsName)) OrElse dv(0)(FieldsName) <> CDbl(Control.Text) Then
                                     dv(0)(FieldsName) = CDbl(Control.Text)
                                 End If
                             Case "Single"
@@ -195,7 +195,7 @@ Public Class Binding
                                 If FormatString <> "" Then
                                     Control.Text = Format(CSng(Control.Text), FormatString)
                                 End If
-                                If dv(0)(FieldsName) <> CSng(Control.Text) Then
+                                If IsDBNull(dv(0)(FieldsName)) OrElse dv(0)(FieldsName) <> CSng(Control.Text) Then
                                     dv(0)(FieldsName) = CSng(Control.Text)
                                 End If
                             Case "String" '文本类型
@@ -212,12 +212,12 @@ Public Class Binding
                         End Select
                     Case "System.Windows.Forms.DateTimePicker"
                         Dim t As DateTimePicker = Control
-                        If dv(0)(FieldsName) <> t.Value Then
+                        If IsDBNull(dv(0)(FieldsName)) OrElse dv(0)(FieldsName) <> t.Value Then
                             dv(0)(FieldsName) = t.Value
                         End If
                     Case "System.Windows.Forms.NumericUpDown"
                         Dim t As NumericUpDown = Control
-                        If dv(0)(FieldsName) <> t.Value Then
+                        If IsDBNull(dv(0)(FieldsName)) OrElse dv(0)(FieldsName) <> t.Value Then
                             dv(0)(FieldsName) = t.Value
                         End If
                 End Select

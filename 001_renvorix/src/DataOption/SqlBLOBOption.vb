@@ -88,7 +88,7 @@ Public Class SqlBLOBOption
                 Dim nStart1 As Date = Now
                 Dim mSql As String = "READTEXT " + TableName + ".[" + BLOBFieldsName + "] " + strPointer + " " + CStr(nStart) + " " + CStr(nSize) + " HOLDLOCK"
                 mRet = CurDataOption.ExecuteSQL(mSql)
-                If mRet.Message <> "Success" Then Return mRet.Message
+                If mRet.Message <> "Success" Then Throw New Exception(mRet.Message)
                 BLOBData = CType(mRet.DT.Rows(0).Item(BLOBFieldsName), Byte())
                 If Not bIsPerformance Then
                     Dim ctime As TimeSpan = Now - nStart1
@@ -152,7 +152,7 @@ Public Class SqlBLOBOption
                 Dim tmpStrData As String = ConvertBytesToHex(Buffer)
                 Dim mStrSql As String = "UPDATETEXT " + TableName + "." + BLOBFieldsName + " " + strPointer + " " + CStr(startingOff) + " " + CStr(bytesTaken) + " WITH LOG " + tmpStrData
                 mRet = CurDataOption.ExecuteSQL(mStrSql)
-                If mRet.Message <> "Success" Then Return mRet.Message
+                If mRet.Message <> "Success" Then Throw New Exception(mRet.Message)
                 If Not bIsPerformance Then
                     Dim ctime As TimeSpan = Now - nStart1
                     If ctime.TotalMilliseconds < 1000 Then

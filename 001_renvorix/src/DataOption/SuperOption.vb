@@ -153,6 +153,7 @@ Public Class SuperOption
     Public Function WebServiceURL() As String
         Dim t As String = LCase(ConnectionParameter.ServerAddress)
         Dim i As Integer = t.IndexOf("http://")
+        If i = -1 Then i = t.IndexOf("https://")
         If i = -1 Then
             Return "http://" & ConnectionParameter.ServerAddress & "/WebServices/CoreService.asmx"
         Else
@@ -210,10 +211,11 @@ Public Class SuperOption
 
     Public Function ExecuteSQLbyTransaction(ByVal SqlText As String) As ReturnResult
         Dim sb As New Text.StringBuilder
+        sb.AppendLine("SET XACT_ABORT ON")
         sb.AppendLine("BEGIN TRANSACTION")
         sb.AppendLine(SqlText)
         sb.AppendLine("IF @@Error != 0 ROLLBACK TRANSACTION")
-        sb.AppendLine("COMMIT TRANSACTION")
+        sb.AppendLine("IF @@TRANCOUNT > 0 COMMIT TRANSACTION")
         Return ExecuteSQL(sb.ToString)
     End Function
 #End Region
@@ -251,7 +253,6 @@ Public Class SuperOption
                         ws.Url = WebServiceURL()
                         ReturnValue = ws.Update(MakeUserKey, ds, Columns, ConnectionParameter.DatabaseName, CommandTimeout)
                         If Not ReturnValue = "Success" Then
-                            SrcTable.RejectChanges()
                             Return ReturnValue
                         End If
                     Case DatabaseTypes.DSN
@@ -404,19 +405,19 @@ Public Class SuperOption
             For i As Integer = 0 To DestDataTable.Columns.Count - 1
                 v1 &= DestDataTable.Columns(i).ColumnName
                 Select Case DestDataTable.Columns(i).DataType.FullName
-                    Case "System.Int64", "System.Int32", "System.Decimal"
+                    Case "System.Int64", "System.Int32", "System.Int16", "System.Byte", "System.Decimal", "System.Double", "System.Single"
                         If rower(DestDataTable.Columns(i).ColumnName) Is System.DBNull.Value Then
                             v2 &= "null"
                         Else
-                            v2 &= rower(DestDataTable.Columns(i).ColumnName)
+                            v2 &= Convert.ToString(rower(DestDataTable.Columns(i).ColumnName), Globalization.CultureInfo.InvariantCulture)
                         End If
-                    Case "System.String"
+                    Case "System.String", "System.Guid"
                         v2 &= "'" & rower(DestDataTable.Columns(i).ColumnName).ToString().Replace("'", "''") & "'"
                     Case "System.DateTime"
                         If rower(DestDataTable.Columns(i).ColumnName) Is System.DBNull.Value Then
                             v2 &= "null"
                         Else
-                            v2 &= "'" & rower(DestDataTable.Columns(i).ColumnName) & "'"
+                            v2 &= "'" & CDate(rower(DestDataTable.Columns(i).ColumnName)).ToString("yyyyMMdd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture) & "'"
                         End If
                     Case "System.Boolean"
                         If rower(DestDataTable.Columns(i).ColumnName) = True Then
@@ -447,19 +448,19 @@ Public Class SuperOption
                 If rower(DestDataTable.Columns(i).ColumnName) & "" <> rower(DestDataTable.Columns(i).ColumnName, DataRowVersion.Original) & "" Then
                     v1 &= DestDataTable.Columns(i).ColumnName
                     Select Case DestDataTable.Columns(i).DataType.FullName
-                        Case "System.Int64", "System.Int32", "System.Decimal"
+                        Case "System.Int64", "System.Int32", "System.Int16", "System.Byte", "System.Decimal", "System.Double", "System.Single"
                             If rower(DestDataTable.Columns(i).ColumnName) Is System.DBNull.Value Then
                                 v1 &= "=null"
                             Else
-                                v1 &= "=" & rower(DestDataTable.Columns(i).ColumnName)
+                                v1 &= "=" & Convert.ToString(rower(DestDataTable.Columns(i).ColumnName), Globalization.CultureInfo.InvariantCulture)
                             End If
-                        Case "System.String"
+                        Case "System.String", "System.Guid"
                             v1 &= "=" & "'" & rower(DestDataTable.Columns(i).ColumnName).ToString().Replace("'", "''") & "'"
                         Case "System.DateTime"
                             If rower(DestDataTable.Columns(i).ColumnName) Is System.DBNull.Value Then
                                 v1 &= "=null"
                             Else
-                                v1 &= "=" & "'" & rower(DestDataTable.Columns(i).ColumnName) & "'"
+                                v1 &= "=" & "'" & CDate(rower(DestDataTable.Columns(i).ColumnName)).ToString("yyyyMMdd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture) & "'"
                             End If
                         Case "System.Boolean"
                             If rower(DestDataTable.Columns(i).ColumnName) = True Then
@@ -517,6 +518,7 @@ Public Class SuperOption
     Public Function GetFieldsValue(ByVal SqlText As String, ByVal ColumnName As String) As Object
         Try
             Dim r As ReturnResult = ExecuteSQL(SqlText)
+            If Not r.Message = "Success" Then Throw New Exception(r.Message)
             If r.DataSet.Tables(0).Rows.Count > 0 Then
                 Return r.DataSet.Tables(0).Rows(0).Item(ColumnName)
             Else
@@ -531,6 +533,7 @@ Public Class SuperOption
     Public Function GetFieldsValue(ByVal SqlText As String, ByVal ColumnIndex As Integer) As Object
         Try
             Dim r As ReturnResult = ExecuteSQL(SqlText)
+            If Not r.Message = "Success" Then Throw New Exception(r.Message)
             If r.DataSet.Tables(0).Rows.Count > 0 Then
                 Return r.DataSet.Tables(0).Rows(0).Item(ColumnIndex)
             Else

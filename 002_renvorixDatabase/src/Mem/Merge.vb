@@ -4,12 +4,12 @@ Namespace Mem
 ''' </summary>
 Public Class Merge
 	Public Overloads Shared Function Exec(ByVal srcMemberID As Long, ByVal destMemberID As Long, ByVal CurOperator As String) As ReturnResult
-		If CurOperator.GetType().Name = "String" Then CurOperator = Replace(CurOperator, "'", "''")
+		If TypeOf CurOperator Is String Then CurOperator = Replace(CurOperator, "'", "''")
 Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Mem_Merge " & srcMemberID & "," & destMemberID & ",'" & CurOperator & "'")
 		Return result
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal srcMemberID As Long, ByVal destMemberID As Long, ByVal CurOperator As String) As String
-		If CurOperator.GetType().Name = "String" Then CurOperator = Replace(CurOperator, "'", "''")
+		If TypeOf CurOperator Is String Then CurOperator = Replace(CurOperator, "'", "''")
 Return "Mem_Merge " & srcMemberID & "," & destMemberID & ",'" & CurOperator & "'"
 	End Function
 

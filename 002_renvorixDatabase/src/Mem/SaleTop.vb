@@ -4,18 +4,18 @@ Namespace Mem
 ''' </summary>
 Public Class SaleTop
 	Public Overloads Shared Function Exec(ByVal BeginDate As String, ByVal EndDate As String, ByVal MemberType As String, ByVal SortType As String) As ReturnResult
-		If BeginDate.GetType().Name = "String" Then BeginDate = Replace(BeginDate, "'", "''")
-If EndDate.GetType().Name = "String" Then EndDate = Replace(EndDate, "'", "''")
-If MemberType.GetType().Name = "String" Then MemberType = Replace(MemberType, "'", "''")
-If SortType.GetType().Name = "String" Then SortType = Replace(SortType, "'", "''")
+		If TypeOf BeginDate Is String Then BeginDate = Replace(BeginDate, "'", "''")
+If TypeOf EndDate Is String Then EndDate = Replace(EndDate, "'", "''")
+If TypeOf MemberType Is String Then MemberType = Replace(MemberType, "'", "''")
+If TypeOf SortType Is String Then SortType = Replace(SortType, "'", "''")
 Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Mem_SaleTop '" & BeginDate & "','" & EndDate & "','" & MemberType & "','" & SortType & "'")
 		Return result
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal BeginDate As String, ByVal EndDate As String, ByVal MemberType As String, ByVal SortType As String) As String
-		If BeginDate.GetType().Name = "String" Then BeginDate = Replace(BeginDate, "'", "''")
-If EndDate.GetType().Name = "String" Then EndDate = Replace(EndDate, "'", "''")
-If MemberType.GetType().Name = "String" Then MemberType = Replace(MemberType, "'", "''")
-If SortType.GetType().Name = "String" Then SortType = Replace(SortType, "'", "''")
+		If TypeOf BeginDate Is String Then BeginDate = Replace(BeginDate, "'", "''")
+If TypeOf EndDate Is String Then EndDate = Replace(EndDate, "'", "''")
+If TypeOf MemberType Is String Then MemberType = Replace(MemberType, "'", "''")
+If TypeOf SortType Is String Then SortType = Replace(SortType, "'", "''")
 Return "Mem_SaleTop '" & BeginDate & "','" & EndDate & "','" & MemberType & "','" & SortType & "'"
 	End Function
 

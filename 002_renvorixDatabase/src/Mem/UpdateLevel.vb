@@ -1,16 +1,16 @@
 Namespace Mem
 Public Class UpdateLevel
 	Public Overloads Shared Function Exec(ByVal RecordID As Long, ByVal MemberID As Long, ByVal MemberType As Integer, ByVal DealMoney As Decimal, ByVal hykMoney As Decimal, ByVal Recorder As String, ByVal BillSN As String, ByVal SubCompany As String) As ReturnResult
-		If Recorder.GetType().Name = "String" Then Recorder = Replace(Recorder, "'", "''")
-If BillSN.GetType().Name = "String" Then BillSN = Replace(BillSN, "'", "''")
-If SubCompany.GetType().Name = "String" Then SubCompany = Replace(SubCompany, "'", "''")
+		If TypeOf Recorder Is String Then Recorder = Replace(Recorder, "'", "''")
+If TypeOf BillSN Is String Then BillSN = Replace(BillSN, "'", "''")
+If TypeOf SubCompany Is String Then SubCompany = Replace(SubCompany, "'", "''")
 Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Mem_UpdateLevel " & RecordID & "," & MemberID & "," & MemberType & "," & DealMoney & "," & hykMoney & ",'" & Recorder & "','" & BillSN & "','" & SubCompany & "'")
 		Return result
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal RecordID As Long, ByVal MemberID As Long, ByVal MemberType As Integer, ByVal DealMoney As Decimal, ByVal hykMoney As Decimal, ByVal Recorder As String, ByVal BillSN As String, ByVal SubCompany As String) As String
-		If Recorder.GetType().Name = "String" Then Recorder = Replace(Recorder, "'", "''")
-If BillSN.GetType().Name = "String" Then BillSN = Replace(BillSN, "'", "''")
-If SubCompany.GetType().Name = "String" Then SubCompany = Replace(SubCompany, "'", "''")
+		If TypeOf Recorder Is String Then Recorder = Replace(Recorder, "'", "''")
+If TypeOf BillSN Is String Then BillSN = Replace(BillSN, "'", "''")
+If TypeOf SubCompany Is String Then SubCompany = Replace(SubCompany, "'", "''")
 Return "Mem_UpdateLevel " & RecordID & "," & MemberID & "," & MemberType & "," & DealMoney & "," & hykMoney & ",'" & Recorder & "','" & BillSN & "','" & SubCompany & "'"
 	End Function
 

@@ -1,12 +1,12 @@
 Namespace Oper
 Public Class GetRetailBill
 	Public Overloads Shared Function Exec(ByVal BillID As String) As ReturnResult
-		If BillID.GetType().Name = "String" Then BillID = Replace(BillID, "'", "''")
+		If TypeOf BillID Is String Then BillID = Replace(BillID, "'", "''")
 Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Oper_GetRetailBill '" & BillID & "'")
 		Return result
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal BillID As String) As String
-		If BillID.GetType().Name = "String" Then BillID = Replace(BillID, "'", "''")
+		If TypeOf BillID Is String Then BillID = Replace(BillID, "'", "''")
 Return "Oper_GetRetailBill '" & BillID & "'"
 	End Function
 

@@ -1,16 +1,16 @@
 Namespace Oper
 Public Class InByMonth
 	Public Overloads Shared Function Exec(ByVal RowFilter As String, ByVal BeginDate As String, ByVal EndDate As String) As ReturnResult
-		If RowFilter.GetType().Name = "String" Then RowFilter = Replace(RowFilter, "'", "''")
-If BeginDate.GetType().Name = "String" Then BeginDate = Replace(BeginDate, "'", "''")
-If EndDate.GetType().Name = "String" Then EndDate = Replace(EndDate, "'", "''")
+		If TypeOf RowFilter Is String Then RowFilter = Replace(RowFilter, "'", "''")
+If TypeOf BeginDate Is String Then BeginDate = Replace(BeginDate, "'", "''")
+If TypeOf EndDate Is String Then EndDate = Replace(EndDate, "'", "''")
 Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Oper_InByMonth '" & RowFilter & "','" & BeginDate & "','" & EndDate & "'")
 		Return result
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal RowFilter As String, ByVal BeginDate As String, ByVal EndDate As String) As String
-		If RowFilter.GetType().Name = "String" Then RowFilter = Replace(RowFilter, "'", "''")
-If BeginDate.GetType().Name = "String" Then BeginDate = Replace(BeginDate, "'", "''")
-If EndDate.GetType().Name = "String" Then EndDate = Replace(EndDate, "'", "''")
+		If TypeOf RowFilter Is String Then RowFilter = Replace(RowFilter, "'", "''")
+If TypeOf BeginDate Is String Then BeginDate = Replace(BeginDate, "'", "''")
+If TypeOf EndDate Is String Then EndDate = Replace(EndDate, "'", "''")
 Return "Oper_InByMonth '" & RowFilter & "','" & BeginDate & "','" & EndDate & "'"
 	End Function
 

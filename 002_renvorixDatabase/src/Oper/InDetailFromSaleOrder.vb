@@ -1,18 +1,18 @@
 Namespace Oper
 Public Class InDetailFromSaleOrder
 	Public Overloads Shared Function Exec(ByVal WhereString As String, ByVal KeyName As String, ByVal PageIndexStr As String, ByVal PageSizeStr As String) As ReturnResult
-		If WhereString.GetType().Name = "String" Then WhereString = Replace(WhereString, "'", "''")
-If KeyName.GetType().Name = "String" Then KeyName = Replace(KeyName, "'", "''")
-If PageIndexStr.GetType().Name = "String" Then PageIndexStr = Replace(PageIndexStr, "'", "''")
-If PageSizeStr.GetType().Name = "String" Then PageSizeStr = Replace(PageSizeStr, "'", "''")
+		If TypeOf WhereString Is String Then WhereString = Replace(WhereString, "'", "''")
+If TypeOf KeyName Is String Then KeyName = Replace(KeyName, "'", "''")
+If TypeOf PageIndexStr Is String Then PageIndexStr = Replace(PageIndexStr, "'", "''")
+If TypeOf PageSizeStr Is String Then PageSizeStr = Replace(PageSizeStr, "'", "''")
 Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Oper_InDetailFromSaleOrder '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
 		Return result
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal WhereString As String, ByVal KeyName As String, ByVal PageIndexStr As String, ByVal PageSizeStr As String) As String
-		If WhereString.GetType().Name = "String" Then WhereString = Replace(WhereString, "'", "''")
-If KeyName.GetType().Name = "String" Then KeyName = Replace(KeyName, "'", "''")
-If PageIndexStr.GetType().Name = "String" Then PageIndexStr = Replace(PageIndexStr, "'", "''")
-If PageSizeStr.GetType().Name = "String" Then PageSizeStr = Replace(PageSizeStr, "'", "''")
+		If TypeOf WhereString Is String Then WhereString = Replace(WhereString, "'", "''")
+If TypeOf KeyName Is String Then KeyName = Replace(KeyName, "'", "''")
+If TypeOf PageIndexStr Is String Then PageIndexStr = Replace(PageIndexStr, "'", "''")
+If TypeOf PageSizeStr Is String Then PageSizeStr = Replace(PageSizeStr, "'", "''")
 Return "Oper_InDetailFromSaleOrder '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'"
 	End Function
 

@@ -1,17 +1,17 @@
 Namespace Oper
 Public Class InOrderPendingDetailByProduct
     Public Shared Function Exec(ByVal WhereString As String, ByVal KeyName As String, ByVal PageIndexStr As String, ByVal PageSizeStr As String) As ReturnResult
-        If WhereString.GetType().Name = "String" Then WhereString = Replace(WhereString, "'", "''")
-        If KeyName.GetType().Name = "String" Then KeyName = Replace(KeyName, "'", "''")
-        If PageIndexStr.GetType().Name = "String" Then PageIndexStr = Replace(PageIndexStr, "'", "''")
-        If PageSizeStr.GetType().Name = "String" Then PageSizeStr = Replace(PageSizeStr, "'", "''")
+        If TypeOf WhereString Is String Then WhereString = Replace(WhereString, "'", "''")
+        If TypeOf KeyName Is String Then KeyName = Replace(KeyName, "'", "''")
+        If TypeOf PageIndexStr Is String Then PageIndexStr = Replace(PageIndexStr, "'", "''")
+        If TypeOf PageSizeStr Is String Then PageSizeStr = Replace(PageSizeStr, "'", "''")
         Return My.MyDB.GetDataOption().ExecuteSQL("Oper_InOrderPendingDetailByProduct '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
     End Function
     Public Shared Function GetExecString(ByVal WhereString As String, ByVal KeyName As String, ByVal PageIndexStr As String, ByVal PageSizeStr As String) As String
-        If WhereString.GetType().Name = "String" Then WhereString = Replace(WhereString, "'", "''")
-        If KeyName.GetType().Name = "String" Then KeyName = Replace(KeyName, "'", "''")
-        If PageIndexStr.GetType().Name = "String" Then PageIndexStr = Replace(PageIndexStr, "'", "''")
-        If PageSizeStr.GetType().Name = "String" Then PageSizeStr = Replace(PageSizeStr, "'", "''")
+        If TypeOf WhereString Is String Then WhereString = Replace(WhereString, "'", "''")
+        If TypeOf KeyName Is String Then KeyName = Replace(KeyName, "'", "''")
+        If TypeOf PageIndexStr Is String Then PageIndexStr = Replace(PageIndexStr, "'", "''")
+        If TypeOf PageSizeStr Is String Then PageSizeStr = Replace(PageSizeStr, "'", "''")
         Return "Oper_InOrderPendingDetailByProduct '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'"
     End Function
     Public Shared Function ToString() As String

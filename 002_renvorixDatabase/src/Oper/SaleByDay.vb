@@ -1,11 +1,11 @@
 Namespace Oper
 Public Class SaleByDay
     Public Shared Function Exec(ByVal Year As Integer, ByVal Month As Integer, ByVal WhereString As String) As ReturnResult
-        If WhereString.GetType().Name = "String" Then WhereString = Replace(WhereString, "'", "''")
+        If TypeOf WhereString Is String Then WhereString = Replace(WhereString, "'", "''")
         Return My.MyDB.GetDataOption().ExecuteSQL("Oper_SaleByDay " & Year & "," & Month & ",'" & WhereString & "'")
     End Function
     Public Shared Function GetExecString(ByVal Year As Integer, ByVal Month As Integer, ByVal WhereString As String) As String
-        If WhereString.GetType().Name = "String" Then WhereString = Replace(WhereString, "'", "''")
+        If TypeOf WhereString Is String Then WhereString = Replace(WhereString, "'", "''")
         Return "Oper_SaleByDay " & Year & "," & Month & ",'" & WhereString & "'"
     End Function
     Public Shared Function ToString() As String
