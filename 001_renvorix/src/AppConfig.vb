@@ -42,7 +42,7 @@ Public Class AppConfig
                     Dim fs As New FileStream(fn, FileMode.Open, FileAccess.Read)
                     ' The buffer is sized to the whole file so it can be decompressed in one
                     ' piece.
-                    Dim bt((fs.Length - 1) + 1) As Byte
+                    Dim bt(fs.Length) As Byte
                     fs.Read(bt, 0, bt.Length)
                     fs.Close()
                     Dim inputData As Byte() = Decompress(bt)
@@ -292,7 +292,7 @@ Public Class AppConfig
         Dim outputStream As New MemoryStream()
         Dim size As Integer = 8192
         Dim readCount As Integer = 0
-        Dim buffer((size - 1) + 1) As Byte
+        Dim buffer(size) As Byte
         Dim decompressStream As New GZipStream(inputStream, CompressionMode.Decompress)
         ' Reads in 8192-byte chunks until Read returns 0, because the uncompressed length is not
         ' known ahead of time.

@@ -18,7 +18,7 @@ Partial Friend Class FrmMsgBox
     ''' Applies Buttons, MsgText and CloseTime, then sizes the form. Set these fields before showing
     ''' the form, because they are read only here.
     ''' </summary>
-    Private Sub Form4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmMsgBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '消息的默认自动消失
         If CloseTime <> 0 Then
             Timer1.Interval = 1000
@@ -47,15 +47,13 @@ Partial Friend Class FrmMsgBox
                         FocusButton = Button1
                         Button1.Focus()
                 End Select
-            ' OkCancel Or YesNo has the same value as RetryCancel, so this is RetryCancel with the
-            ' second button as the default.
-            Case MsgBoxStyle.RetryCancel, MsgBoxStyle.OkCancel Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2
+            Case MsgBoxStyle.RetryCancel, MsgBoxStyle.RetryCancel Or MsgBoxStyle.DefaultButton2
                 Button3.Visible = False
                 Button1.Text = "重试"
                 Button2.Text = "取消"
                 PictureBox1.Image = Me.Question.Image
                 Select Case Buttons
-                    Case MsgBoxStyle.OkCancel Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2
+                    Case MsgBoxStyle.RetryCancel Or MsgBoxStyle.DefaultButton2
                         FocusButton = Button2
                         Button2.Focus()
                     Case Else
@@ -75,18 +73,16 @@ Partial Friend Class FrmMsgBox
                         FocusButton = Button1
                         Button1.Focus()
                 End Select
-            ' OkCancel Or AbortRetryIgnore has the same value as YesNoCancel, so these are
-            ' YesNoCancel with an icon or default-button flag.
-            Case MsgBoxStyle.YesNoCancel, MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question, MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.DefaultButton2, MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.DefaultButton3, MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3
+            Case MsgBoxStyle.YesNoCancel, MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, MsgBoxStyle.YesNoCancel Or MsgBoxStyle.DefaultButton2, MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, MsgBoxStyle.YesNoCancel Or MsgBoxStyle.DefaultButton3, MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3
                 Button1.Text = "是"
                 Button2.Text = "否"
                 Button3.Text = "取消"
                 PictureBox1.Image = Me.Question.Image
                 Select Case Buttons
-                    Case MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.DefaultButton2, MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
+                    Case MsgBoxStyle.YesNoCancel Or MsgBoxStyle.DefaultButton2, MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
                         FocusButton = Button2
                         Button2.Focus()
-                    Case MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.DefaultButton3, MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3
+                    Case MsgBoxStyle.YesNoCancel Or MsgBoxStyle.DefaultButton3, MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3
                         FocusButton = Button3
                         Button3.Focus()
                     Case Else
@@ -119,7 +115,7 @@ Partial Friend Class FrmMsgBox
         ' For narrow text the size is not changed below, so SizeChanged would not run again. Call
         ' it here to lay out the buttons that are now visible.
         If Label1.Width <= 185 Then
-            Form4_SizeChanged(Nothing, Nothing)
+            FrmMsgBox_SizeChanged(Nothing, Nothing)
         End If
         If Label1.Width >= 185 Or Label1.Height > 50 Then
             ' The top of the last character gives the wrapped text height.
@@ -139,7 +135,7 @@ Partial Friend Class FrmMsgBox
         End If
         Timer2.Enabled = True
     End Sub
-    Private Sub Form4_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.SizeChanged
+    Private Sub FrmMsgBox_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.SizeChanged
         Dim LeftButton As Integer
         ' The last visible button wins, which relies on buttons being hidden from the right. One,
         ' two or three buttons of 82 with a 7 gap give 82, 171 or 260.

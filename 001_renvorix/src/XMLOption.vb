@@ -33,7 +33,7 @@ Public Class XMLOption
     ''' compare the string.
     ''' </summary>
     Public Function SaveDataToResouresFile() As String
-        Dim t_Ret1 As String
+        Dim t_Ret As String
         Dim fs As FileStream = Nothing
         Try
             ' A bare file name has an empty directory part, so this step is skipped and the file
@@ -47,14 +47,14 @@ Public Class XMLOption
             ' DataSource ends in the catch.
             Me.DataSource.WriteXml(fs, XmlWriteMode.WriteSchema)
             fs.Close()
-            t_Ret1 = "Success"
+            t_Ret = "Success"
         Catch ex As Exception
             ' Close the stream if it opened before the failure, so the file is not left locked.
             If fs IsNot Nothing Then fs.Close()
-            t_Ret1 = ex.Message
+            t_Ret = ex.Message
         End Try
 
-        Return t_Ret1
+        Return t_Ret
     End Function
 
     Public Function LoadXMLConfig() As String

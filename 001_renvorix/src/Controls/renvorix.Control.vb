@@ -27,13 +27,13 @@ Namespace Controls
             Dim Bmp As Bitmap
             Bmp = New Bitmap(tSourceBitmap.Width, tSourceBitmap.Height)
 
-            For X As Integer = 0 To Bmp.Height - 1
-                For Y As Integer = 0 To Bmp.Width - 1
-                    Dim clr As Color = tSourceBitmap.GetPixel(Y, X)
-                    ' The weights 0.3+0.59+0.11 sum to 1, so grey stays within 0 to 255. X walks
-                    ' rows and Y walks columns. Source alpha is dropped.
-                    Dim RGB As Integer = CInt(clr.R * 0.3 + clr.G * 0.59 + clr.B * 0.11)
-                    Bmp.SetPixel(Y, X, Color.FromArgb(RGB, RGB, RGB))
+            For Y As Integer = 0 To Bmp.Height - 1
+                For X As Integer = 0 To Bmp.Width - 1
+                    Dim clr As Color = tSourceBitmap.GetPixel(X, Y)
+                    ' The weights 0.3+0.59+0.11 sum to 1, so grey stays within 0 to 255. Source
+                    ' alpha is dropped.
+                    Dim Gray As Integer = CInt(clr.R * 0.3 + clr.G * 0.59 + clr.B * 0.11)
+                    Bmp.SetPixel(X, Y, Color.FromArgb(Gray, Gray, Gray))
                 Next
             Next
             Bmp.MakeTransparent()
@@ -268,12 +268,9 @@ Namespace Controls
             End Get
             Set(ByVal value As Padding)
                 ' The button repaints only when the padding actually changes.
-                If value = Me.t_BorderWidth Then
-                Else
-                    If Me.t_BorderWidth <> value Then
-                        Me.t_BorderWidth = value
-                        Me.Invalidate()
-                    End If
+                If Me.t_BorderWidth <> value Then
+                    Me.t_BorderWidth = value
+                    Me.Invalidate()
                 End If
             End Set
         End Property

@@ -75,9 +75,9 @@ Public Class Binding
     ''' </summary>
     Sub New(ByVal b_Control As Control)
         Control = b_Control
-        AddHandler Control.LostFocus, AddressOf Control_LostFoucs
+        AddHandler Control.LostFocus, AddressOf Control_LostFocus
     End Sub
-    Private Sub Control_LostFoucs(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Control_LostFocus(ByVal sender As Object, ByVal e As EventArgs)
         WriteValue()
     End Sub
     ''' <summary>
@@ -103,9 +103,7 @@ Public Class Binding
                     dv.RowFilter = "id=" & id
                 End If
 
-                Dim l As String = Control.GetType.FullName, rl As String
-                rl = l
-                Select Case rl
+                Select Case Control.GetType.FullName
                     Case "System.Windows.Forms.TextBox", "System.Windows.Forms.ComboBox", "renvorix.ComboBox"
                         '文本类
                         If FormatString <> "" Then
@@ -147,9 +145,7 @@ Public Class Binding
                     dv.RowFilter = "id=" & id
                 End If
 
-                Dim l As String = Control.GetType.FullName, rl As String
-                rl = l
-                Select Case rl
+                Select Case Control.GetType.FullName
                     Case "System.Windows.Forms.TextBox", "System.Windows.Forms.ComboBox", "renvorix.ComboBox"
                         Dim tf As String = "", tv As Object = dv(0)(FieldsName)
                         If tv Is DBNull.Value Then
@@ -287,7 +283,7 @@ Public Class Binding
         End Set
     End Property
     Public Sub Remove()
-        RemoveHandler Control.LostFocus, AddressOf Control_LostFoucs
+        RemoveHandler Control.LostFocus, AddressOf Control_LostFocus
     End Sub
 End Class
 End Namespace

@@ -85,13 +85,13 @@ Public Class SqlBLOBOption
                     nSize = nFileLength - nStart
                     ReDim BLOBData(CInt(nSize - 1))
                 End If
-                Dim nStart1 As Date = Now
+                Dim dStartTime As Date = Now
                 Dim mSql As String = "READTEXT " + TableName + ".[" + BLOBFieldsName + "] " + strPointer + " " + CStr(nStart) + " " + CStr(nSize) + " HOLDLOCK"
                 mRet = CurDataOption.ExecuteSQL(mSql)
                 If mRet.Message <> "Success" Then Throw New Exception(mRet.Message)
                 BLOBData = CType(mRet.DT.Rows(0).Item(BLOBFieldsName), Byte())
                 If Not bIsPerformance Then
-                    Dim ctime As TimeSpan = Now - nStart1
+                    Dim ctime As TimeSpan = Now - dStartTime
                     If ctime.TotalMilliseconds < 1000 Then
                         If ctime.TotalMilliseconds = 0 Then
                             nSize = 20480
@@ -148,13 +148,13 @@ Public Class SqlBLOBOption
 
             Do While Buffer.Length > 0
                 'update the text.
-                Dim nStart1 As Date = Now
+                Dim dStartTime As Date = Now
                 Dim tmpStrData As String = ConvertBytesToHex(Buffer)
                 Dim mStrSql As String = "UPDATETEXT " + TableName + "." + BLOBFieldsName + " " + strPointer + " " + CStr(startingOff) + " " + CStr(bytesTaken) + " WITH LOG " + tmpStrData
                 mRet = CurDataOption.ExecuteSQL(mStrSql)
                 If mRet.Message <> "Success" Then Throw New Exception(mRet.Message)
                 If Not bIsPerformance Then
-                    Dim ctime As TimeSpan = Now - nStart1
+                    Dim ctime As TimeSpan = Now - dStartTime
                     If ctime.TotalMilliseconds < 1000 Then
                         If ctime.TotalMilliseconds = 0 Then
                             bytesToWrite = 20480

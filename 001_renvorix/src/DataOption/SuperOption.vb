@@ -149,7 +149,6 @@ Public Class SuperOption
         Return t_SqlConnection
     End Function
 
-    Private t_WebServiceURL As String
     Public Function WebServiceURL() As String
         Dim t As String = LCase(ConnectionParameter.ServerAddress)
         Dim i As Integer = t.IndexOf("http://")
@@ -397,7 +396,7 @@ Public Class SuperOption
         End Select
     End Function
 
-    Private Function GetRowInsertSQL(ByVal rower As DataRow, ByVal DestDataTable As DataTable, ByVal dtn As String) As ReturnResult
+    Private Function GetRowInsertSQL(ByVal row As DataRow, ByVal DestDataTable As DataTable, ByVal TableName As String) As ReturnResult
         Dim ReturnResults As New ReturnResult
         Try
             Dim v1 As String = ""
@@ -406,21 +405,21 @@ Public Class SuperOption
                 v1 &= DestDataTable.Columns(i).ColumnName
                 Select Case DestDataTable.Columns(i).DataType.FullName
                     Case "System.Int64", "System.Int32", "System.Int16", "System.Byte", "System.Decimal", "System.Double", "System.Single"
-                        If rower(DestDataTable.Columns(i).ColumnName) Is System.DBNull.Value Then
+                        If row(DestDataTable.Columns(i).ColumnName) Is System.DBNull.Value Then
                             v2 &= "null"
                         Else
-                            v2 &= Convert.ToString(rower(DestDataTable.Columns(i).ColumnName), Globalization.CultureInfo.InvariantCulture)
+                            v2 &= Convert.ToString(row(DestDataTable.Columns(i).ColumnName), Globalization.CultureInfo.InvariantCulture)
                         End If
                     Case "System.String", "System.Guid"
-                        v2 &= "'" & rower(DestDataTable.Columns(i).ColumnName).ToString().Replace("'", "''") & "'"
+                        v2 &= "'" & row(DestDataTable.Columns(i).ColumnName).ToString().Replace("'", "''") & "'"
                     Case "System.DateTime"
-                        If rower(DestDataTable.Columns(i).ColumnName) Is System.DBNull.Value Then
+                        If row(DestDataTable.Columns(i).ColumnName) Is System.DBNull.Value Then
                             v2 &= "null"
                         Else
-                            v2 &= "'" & CDate(rower(DestDataTable.Columns(i).ColumnName)).ToString("yyyyMMdd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture) & "'"
+                            v2 &= "'" & CDate(row(DestDataTable.Columns(i).ColumnName)).ToString("yyyyMMdd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture) & "'"
                         End If
                     Case "System.Boolean"
-                        If rower(DestDataTable.Columns(i).ColumnName) = True Then
+                        If row(DestDataTable.Columns(i).ColumnName) = True Then
                             v2 &= "1"
                         Else
                             v2 &= "0"
@@ -432,7 +431,7 @@ Public Class SuperOption
                 End If
             Next
             ReturnResults.Message = "Success"
-            ReturnResults.obj = "INSERT INTO [dbo].[" & dtn & "] (" & v1 & ") values(" & v2 & ")"
+            ReturnResults.obj = "INSERT INTO [dbo].[" & TableName & "] (" & v1 & ") values(" & v2 & ")"
             Return ReturnResults
         Catch ex As Exception
             ReturnResults.Message = ex.Message
@@ -440,30 +439,30 @@ Public Class SuperOption
         End Try
     End Function
 
-    Private Function GetRowUpdateSQL(ByVal rower As DataRow, ByVal DestDataTable As DataTable, ByVal dtn As String) As ReturnResult
+    Private Function GetRowUpdateSQL(ByVal row As DataRow, ByVal DestDataTable As DataTable, ByVal TableName As String) As ReturnResult
         Dim ReturnResults As New ReturnResult
         Try
             Dim v1 As String = ""
             For i As Integer = 0 To DestDataTable.Columns.Count - 1
-                If rower(DestDataTable.Columns(i).ColumnName) & "" <> rower(DestDataTable.Columns(i).ColumnName, DataRowVersion.Original) & "" Then
+                If row(DestDataTable.Columns(i).ColumnName) & "" <> row(DestDataTable.Columns(i).ColumnName, DataRowVersion.Original) & "" Then
                     v1 &= DestDataTable.Columns(i).ColumnName
                     Select Case DestDataTable.Columns(i).DataType.FullName
                         Case "System.Int64", "System.Int32", "System.Int16", "System.Byte", "System.Decimal", "System.Double", "System.Single"
-                            If rower(DestDataTable.Columns(i).ColumnName) Is System.DBNull.Value Then
+                            If row(DestDataTable.Columns(i).ColumnName) Is System.DBNull.Value Then
                                 v1 &= "=null"
                             Else
-                                v1 &= "=" & Convert.ToString(rower(DestDataTable.Columns(i).ColumnName), Globalization.CultureInfo.InvariantCulture)
+                                v1 &= "=" & Convert.ToString(row(DestDataTable.Columns(i).ColumnName), Globalization.CultureInfo.InvariantCulture)
                             End If
                         Case "System.String", "System.Guid"
-                            v1 &= "=" & "'" & rower(DestDataTable.Columns(i).ColumnName).ToString().Replace("'", "''") & "'"
+                            v1 &= "=" & "'" & row(DestDataTable.Columns(i).ColumnName).ToString().Replace("'", "''") & "'"
                         Case "System.DateTime"
-                            If rower(DestDataTable.Columns(i).ColumnName) Is System.DBNull.Value Then
+                            If row(DestDataTable.Columns(i).ColumnName) Is System.DBNull.Value Then
                                 v1 &= "=null"
                             Else
-                                v1 &= "=" & "'" & CDate(rower(DestDataTable.Columns(i).ColumnName)).ToString("yyyyMMdd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture) & "'"
+                                v1 &= "=" & "'" & CDate(row(DestDataTable.Columns(i).ColumnName)).ToString("yyyyMMdd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture) & "'"
                             End If
                         Case "System.Boolean"
-                            If rower(DestDataTable.Columns(i).ColumnName) = True Then
+                            If row(DestDataTable.Columns(i).ColumnName) = True Then
                                 v1 &= "=1"
                             Else
                                 v1 &= "=0"
@@ -477,9 +476,9 @@ Public Class SuperOption
             ReturnResults.Message = "Success"
             If Not v1 = "" Then
                 If Not DestDataTable.Columns.IndexOf("BillID") = -1 Then
-                    ReturnResults.obj = "UPDATE [dbo].[" & dtn & "] set " & v1 & " where BillID=" & rower("BillID", DataRowVersion.Original) & " and id=" & rower("id", DataRowVersion.Original)
+                    ReturnResults.obj = "UPDATE [dbo].[" & TableName & "] set " & v1 & " where BillID=" & row("BillID", DataRowVersion.Original) & " and id=" & row("id", DataRowVersion.Original)
                 Else
-                    ReturnResults.obj = "UPDATE [dbo].[" & dtn & "] set " & v1 & " where id=" & rower("id", DataRowVersion.Original)
+                    ReturnResults.obj = "UPDATE [dbo].[" & TableName & "] set " & v1 & " where id=" & row("id", DataRowVersion.Original)
                 End If
             Else
                 ReturnResults.obj = ""
@@ -511,8 +510,7 @@ Public Class SuperOption
     End Function
 
     Public Function GetTableData(ByVal DataTableName As String) As ReturnResult
-        Dim r As ReturnResult = ExecuteSQL("select * from " & DataTableName)
-        Return r
+        Return ExecuteSQL("select * from " & DataTableName)
     End Function
 
     Public Function GetFieldsValue(ByVal SqlText As String, ByVal ColumnName As String) As Object
