@@ -28,7 +28,7 @@ Partial Class svc_ExecSqlScript_Config
         Me.Label1 = New System.Windows.Forms.Label
         Me.B_Close = New System.Windows.Forms.Button
         Me.B_Save = New System.Windows.Forms.Button
-        Me.Button2 = New System.Windows.Forms.Button
+        Me.B_Exec = New System.Windows.Forms.Button
         Me.TB_ScriptText = New System.Windows.Forms.TextBox
         Me.Label2 = New System.Windows.Forms.Label
         Me.GroupBox1.SuspendLayout()
@@ -99,16 +99,16 @@ Partial Class svc_ExecSqlScript_Config
         Me.B_Save.Text = "保　存"
         Me.B_Save.UseVisualStyleBackColor = True
         '
-        'Button2
+        'B_Exec
         '
-        Me.Button2.Anchor = System.Windows.Forms.AnchorStyles.Bottom
-        Me.Button2.Font = New System.Drawing.Font("微软雅黑", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Button2.Location = New System.Drawing.Point(375, 339)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(78, 32)
-        Me.Button2.TabIndex = 11
-        Me.Button2.Text = "手工执行"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.B_Exec.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.B_Exec.Font = New System.Drawing.Font("微软雅黑", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.B_Exec.Location = New System.Drawing.Point(375, 339)
+        Me.B_Exec.Name = "B_Exec"
+        Me.B_Exec.Size = New System.Drawing.Size(78, 32)
+        Me.B_Exec.TabIndex = 11
+        Me.B_Exec.Text = "手工执行"
+        Me.B_Exec.UseVisualStyleBackColor = True
         '
         'TB_ScriptText
         '
@@ -137,7 +137,7 @@ Partial Class svc_ExecSqlScript_Config
         Me.ClientSize = New System.Drawing.Size(653, 394)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.TB_ScriptText)
-        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.B_Exec)
         Me.Controls.Add(Me.B_Close)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.B_Save)
@@ -160,7 +160,7 @@ Partial Class svc_ExecSqlScript_Config
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents B_Close As System.Windows.Forms.Button
     Friend WithEvents B_Save As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents B_Exec As System.Windows.Forms.Button
     Friend WithEvents TB_ScriptText As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
 End Class

@@ -1,7 +1,7 @@
 Public Class svc_ExecSqlScript_Config
     Dim apc As AppConfig
 
-    Private Sub svc_DatabaseBackup_Config_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub svc_ExecSqlScript_Config_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The same key as the service, so both read and write one .xmcfg file.
         apc = New AppConfig(Application.StartupPath & "\Config\" & GetParameter("KeyName", PublicMethod.DataTypes.String) & ".xmcfg")
         ConnectionConfigControl1.apc = apc
@@ -24,7 +24,7 @@ Public Class svc_ExecSqlScript_Config
         Me.Close()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub B_Exec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Exec.Click
         Dim Exesql As New svc_ExecSqlScript
         ' The run reads the saved config, not unsaved form edits. It blocks until done, and its
         ' result goes to the daily log.

@@ -66,13 +66,13 @@ Public Class ServiceManager
                 Const SERVICE_AUTO_START As Integer = &H2
 
                 dwStartType = SERVICE_AUTO_START
-                Const SERVICE_CONTROL_NORMAL As Integer = &H1
+                Const SERVICE_ERROR_NORMAL As Integer = &H1
                 ' Standard required rights plus every service-specific right: &HF0000 Or &H1FF
                 ' gives &HF01FF.
                 Const SERVICE_ALL_ACCESS As Integer = &HF0000 Or &H1 Or &H4 Or &H8 Or _
                          &H2 Or &H10 Or &H20 Or &H40 Or &H80 Or &H100
                 Dim dwDesiredAccess As Integer = SERVICE_ALL_ACCESS
-                Dim dwErrorControl As Integer = SERVICE_CONTROL_NORMAL       '服务不成功将被安装，记录日志: 
+                Dim dwErrorControl As Integer = SERVICE_ERROR_NORMAL       '服务不成功将被安装，记录日志: 
                 Dim scvHandle As IntPtr = CreateService(scHandle, svcName, svcDispName, _
                                                         dwDesiredAccess, dwServiceType, _
                                                         dwStartType, dwErrorControl, _

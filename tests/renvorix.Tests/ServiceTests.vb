@@ -82,13 +82,13 @@ Public Class ServiceTests
             Assert.Equal("03:04", CType(frm.Controls.Find("DateTimePicker1", True)(0), DateTimePicker).Value.ToString("HH:mm"))
             frm.Controls.Find("TB_ScriptText", True)(0).Text = "insert into svc_runs values (now())"
             saved.AddRange(Answer(Sub() CType(frm.Controls.Find("B_Save", True)(0), Button).PerformClick(), Click("Button1")))
-            saved.AddRange(Answer(Sub() CType(frm.Controls.Find("Button2", True)(0), Button).PerformClick(), Click("Button1")))
+            saved.AddRange(Answer(Sub() CType(frm.Controls.Find("B_Exec", True)(0), Button).PerformClick(), Click("Button1")))
             Assert.Equal(1, Runs())
             Assert.Contains("脚本执行成功！", IO.File.ReadAllText(TodayLog))
 
             frm.Controls.Find("TB_ScriptText", True)(0).Text = "insert into no_such_table values (1)"
             saved.AddRange(Answer(Sub() CType(frm.Controls.Find("B_Save", True)(0), Button).PerformClick(), Click("Button1")))
-            saved.AddRange(Answer(Sub() CType(frm.Controls.Find("Button2", True)(0), Button).PerformClick(), Click("Button1")))
+            saved.AddRange(Answer(Sub() CType(frm.Controls.Find("B_Exec", True)(0), Button).PerformClick(), Click("Button1")))
             Assert.Contains("no_such_table", IO.File.ReadAllText(TodayLog))
             CType(frm.Controls.Find("B_Close", True)(0), Button).PerformClick()
             Assert.False(frm.Visible)
