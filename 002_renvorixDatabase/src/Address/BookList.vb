@@ -5,9 +5,7 @@ Public Class BookList
     Public Shared Function Exec(ByVal RootPath As String, ByVal RowFilter As String) As ReturnResult
         If RootPath.GetType.Name = "String" Then RootPath = Replace(RootPath, "'", "''")
         If RowFilter.GetType.Name = "String" Then RowFilter = Replace(RowFilter, "'", "''")
-        Dim res As ReturnResult
-        res = My.MyDB.GetDataOption.ExecuteSQL("Address_BookList '" & RootPath & "','" & RowFilter & "'")
-        Return res
+        Return My.MyDB.GetDataOption.ExecuteSQL("Address_BookList '" & RootPath & "','" & RowFilter & "'")
     End Function
 
     '所有参数可以直接输入 ($signed$)

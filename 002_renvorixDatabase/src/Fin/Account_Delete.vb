@@ -3,9 +3,7 @@ Public Class Account_Delete
 
     '所有参数可以直接输入 ($signed$)
     Public Shared Function Exec(ByVal AccountID As Long) As ReturnResult
-        Dim res As ReturnResult
-        res = My.MyDB.GetDataOption.ExecuteSQL("Fin_Account_Delete " & AccountID & "")
-        Return res
+        Return My.MyDB.GetDataOption.ExecuteSQL("Fin_Account_Delete " & AccountID & "")
     End Function
 
     '所有参数可以直接输入 ($signed$)

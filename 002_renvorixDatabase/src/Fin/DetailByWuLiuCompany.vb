@@ -5,9 +5,7 @@ Public Class DetailByWuLiuCompany
     Public Shared Function Exec(ByVal CompanyID As Long, ByVal BeginDate As String, ByVal EndDate As String) As ReturnResult
         If BeginDate.GetType.Name = "String" Then BeginDate = Replace(BeginDate, "'", "''")
         If EndDate.GetType.Name = "String" Then EndDate = Replace(EndDate, "'", "''")
-        Dim res As ReturnResult
-        res = My.MyDB.GetDataOption.ExecuteSQL("Fin_DetailByWuLiuCompany " & CompanyID & ",'" & BeginDate & "','" & EndDate & "'")
-        Return res
+        Return My.MyDB.GetDataOption.ExecuteSQL("Fin_DetailByWuLiuCompany " & CompanyID & ",'" & BeginDate & "','" & EndDate & "'")
     End Function
 
     '所有参数可以直接输入 ($signed$)

@@ -318,7 +318,7 @@ Namespace Fin
         ''' <remarks></remarks>
         Public Const SubjectID As String = "SubjectID"
         ''' <summary>
-        ''' Column name only, with no summary of its own. Like every constant here, its value is the
+        ''' Column name only. Like every constant here, its value is the
         ''' literal column text and is used both in SQL and as a row key.
         ''' </summary>
         Public Const SubCompanyID As String = "SubCompanyID"
@@ -328,12 +328,12 @@ Namespace Fin
         ''' <remarks></remarks>
         Public Const Recorder As String = "Recorder"
         ''' <summary>
-        ''' Constant with no summary. It is still read by name from the view, so the value must
+        ''' It is read by name from the view, so the value must
         ''' match the view's column exactly.
         ''' </summary>
         Public Const Remark As String = "Remark"
         ''' <summary>
-        ''' Together with the two constants after it, this names a view column that has no summary.
+        ''' Together with the two constants after it, this names a view column.
         ''' Only select text exists for this view, so these columns are read, never written, through
         ''' this class.
         ''' </summary>
@@ -420,7 +420,7 @@ Namespace Fin
         ''' <remarks></remarks>
         Public Const SubCompanyID As String = "SubCompanyID"
         ''' <summary>
-        ''' Column name with no summary. The value is what SQL and row lookups use.
+        ''' Column name. The value is what SQL and row lookups use.
         ''' </summary>
         Public Const Remark As String = "Remark"
         ''' <summary>
@@ -445,7 +445,7 @@ Namespace Fin
         ''' <remarks></remarks>
         Public Const SubjectPath As String = "SubjectPath"
         ''' <summary>
-        ''' Shared view name with no summary of its own. It must match the select strings below.
+        ''' Shared view name. It must match the select strings below.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "Fin_BalanceAdjustByClientDV"
@@ -511,7 +511,7 @@ Namespace Fin
         ''' <remarks></remarks>
         Public Const SubCompanyID As String = "SubCompanyID"
         ''' <summary>
-        ''' Column name with no summary. Values are used verbatim in SQL text.
+        ''' Column name. Values are used verbatim in SQL text.
         ''' </summary>
         Public Const Remark As String = "Remark"
         ''' <summary>
@@ -536,7 +536,7 @@ Namespace Fin
         ''' <remarks></remarks>
         Public Const SubjectPath As String = "SubjectPath"
         ''' <summary>
-        ''' View name with no summary. Keep it identical to the text in the two SelectString
+        ''' View name. Keep it identical to the text in the two SelectString
         ''' overloads.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
@@ -603,7 +603,7 @@ Namespace Fin
         ''' <remarks></remarks>
         Public Const SubCompanyID As String = "SubCompanyID"
         ''' <summary>
-        ''' Column name with no summary. Its value is the literal column text.
+        ''' Column name. Its value is the literal column text.
         ''' </summary>
         Public Const Remark As String = "Remark"
         ''' <summary>
@@ -628,7 +628,7 @@ Namespace Fin
         ''' <remarks></remarks>
         Public Const SubjectPath As String = "SubjectPath"
         ''' <summary>
-        ''' View name with no summary. The same text appears in both SelectString overloads.
+        ''' View name. The same text appears in both SelectString overloads.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "Fin_BalanceAdjustByWuLiuCompanyDV"

@@ -6,9 +6,7 @@ Public Class PayableBySum
         If WhereString.GetType.Name = "String" Then WhereString = Replace(WhereString, "'", "''")
         If BeginDate.GetType.Name = "String" Then BeginDate = Replace(BeginDate, "'", "''")
         If EndDate.GetType.Name = "String" Then EndDate = Replace(EndDate, "'", "''")
-        Dim res As ReturnResult
-        res = My.MyDB.GetDataOption.ExecuteSQL("Fin_PayableBySum '" & WhereString & "','" & BeginDate & "','" & EndDate & "'")
-        Return res
+        Return My.MyDB.GetDataOption.ExecuteSQL("Fin_PayableBySum '" & WhereString & "','" & BeginDate & "','" & EndDate & "'")
     End Function
 
     '所有参数可以直接输入 ($signed$)

@@ -7,9 +7,7 @@ Public Class UnPaymentWuLiuBill
         If KeyName.GetType.Name = "String" Then KeyName = Replace(KeyName, "'", "''")
         If PageIndexStr.GetType.Name = "String" Then PageIndexStr = Replace(PageIndexStr, "'", "''")
         If PageSizeStr.GetType.Name = "String" Then PageSizeStr = Replace(PageSizeStr, "'", "''")
-        Dim res As ReturnResult
-        res = My.MyDB.GetDataOption.ExecuteSQL("Fin_UnPaymentWuLiuBill '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
-        Return res
+        Return My.MyDB.GetDataOption.ExecuteSQL("Fin_UnPaymentWuLiuBill '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
     End Function
 
     '所有参数可以直接输入 ($signed$)

@@ -4,9 +4,7 @@ Public Class GetSalesPromotion
     '所有参数可以直接输入 ($signed$)
     Public Shared Function Exec(ByVal MemberGroupPath As String) As ReturnResult
         If MemberGroupPath.GetType.Name = "String" Then MemberGroupPath = Replace(MemberGroupPath, "'", "''")
-        Dim res As ReturnResult
-        res = My.MyDB.GetDataOption.ExecuteSQL("Mem_GetSalesPromotion '" & MemberGroupPath & "'")
-        Return res
+        Return My.MyDB.GetDataOption.ExecuteSQL("Mem_GetSalesPromotion '" & MemberGroupPath & "'")
     End Function
 
     '所有参数可以直接输入 ($signed$)

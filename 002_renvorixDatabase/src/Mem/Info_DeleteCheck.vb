@@ -3,9 +3,7 @@ Public Class Info_DeleteCheck
 
     '所有参数可以直接输入 ($signed$)
     Public Shared Function Exec(ByVal RecordID As Long) As ReturnResult
-        Dim res As ReturnResult
-        res = My.MyDB.GetDataOption.ExecuteSQL("Mem_Info_DeleteCheck " & RecordID & "")
-        Return res
+        Return My.MyDB.GetDataOption.ExecuteSQL("Mem_Info_DeleteCheck " & RecordID & "")
     End Function
 
     '所有参数可以直接输入 ($signed$)

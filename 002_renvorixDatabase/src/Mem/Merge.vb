@@ -5,8 +5,7 @@ Namespace Mem
 Public Class Merge
 	Public Overloads Shared Function Exec(ByVal srcMemberID As Long, ByVal destMemberID As Long, ByVal CurOperator As String) As ReturnResult
 		If TypeOf CurOperator Is String Then CurOperator = Replace(CurOperator, "'", "''")
-Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Mem_Merge " & srcMemberID & "," & destMemberID & ",'" & CurOperator & "'")
-		Return result
+		Return My.MyDB.GetDataOption().ExecuteSQL("Mem_Merge " & srcMemberID & "," & destMemberID & ",'" & CurOperator & "'")
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal srcMemberID As Long, ByVal destMemberID As Long, ByVal CurOperator As String) As String
 		If TypeOf CurOperator Is String Then CurOperator = Replace(CurOperator, "'", "''")

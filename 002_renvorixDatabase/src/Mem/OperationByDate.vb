@@ -6,8 +6,7 @@ Public Class OperationByDate
 	Public Overloads Shared Function Exec(ByVal DateString As String, ByVal WhereString As String) As ReturnResult
 		If TypeOf DateString Is String Then DateString = Replace(DateString, "'", "''")
 If TypeOf WhereString Is String Then WhereString = Replace(WhereString, "'", "''")
-Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Mem_OperationByDate '" & DateString & "','" & WhereString & "'")
-		Return result
+		Return My.MyDB.GetDataOption().ExecuteSQL("Mem_OperationByDate '" & DateString & "','" & WhereString & "'")
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal DateString As String, ByVal WhereString As String) As String
 		If TypeOf DateString Is String Then DateString = Replace(DateString, "'", "''")

@@ -4,8 +4,7 @@ Namespace Mem
 ''' </summary>
 Public Class OperationHistory
 	Public Overloads Shared Function Exec() As ReturnResult
-Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Mem_OperationHistory ")
-		Return result
+		Return My.MyDB.GetDataOption().ExecuteSQL("Mem_OperationHistory ")
 	End Function
 	Public Overloads Shared Function GetExecString() As String
 		Return "Mem_OperationHistory "

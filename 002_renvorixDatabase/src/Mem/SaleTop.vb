@@ -8,8 +8,7 @@ Public Class SaleTop
 If TypeOf EndDate Is String Then EndDate = Replace(EndDate, "'", "''")
 If TypeOf MemberType Is String Then MemberType = Replace(MemberType, "'", "''")
 If TypeOf SortType Is String Then SortType = Replace(SortType, "'", "''")
-Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Mem_SaleTop '" & BeginDate & "','" & EndDate & "','" & MemberType & "','" & SortType & "'")
-		Return result
+		Return My.MyDB.GetDataOption().ExecuteSQL("Mem_SaleTop '" & BeginDate & "','" & EndDate & "','" & MemberType & "','" & SortType & "'")
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal BeginDate As String, ByVal EndDate As String, ByVal MemberType As String, ByVal SortType As String) As String
 		If TypeOf BeginDate Is String Then BeginDate = Replace(BeginDate, "'", "''")

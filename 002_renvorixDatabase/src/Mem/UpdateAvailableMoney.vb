@@ -1,8 +1,7 @@
 Namespace Mem
 Public Class UpdateAvailableMoney
 	Public Overloads Shared Function Exec() As ReturnResult
-Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Mem_UpdateAvailableMoney ")
-		Return result
+		Return My.MyDB.GetDataOption().ExecuteSQL("Mem_UpdateAvailableMoney ")
 	End Function
 	Public Overloads Shared Function GetExecString() As String
 		Return "Mem_UpdateAvailableMoney "

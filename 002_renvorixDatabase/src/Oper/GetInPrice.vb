@@ -1,8 +1,7 @@
 Namespace Oper
 Public Class GetInPrice
 	Public Overloads Shared Function Exec(ByVal ProductID As Long, ByVal SubCompanyID As Long, ByVal SupplierID As Long) As ReturnResult
-Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Oper_GetInPrice " & ProductID & "," & SubCompanyID & "," & SupplierID & "")
-		Return result
+		Return My.MyDB.GetDataOption().ExecuteSQL("Oper_GetInPrice " & ProductID & "," & SubCompanyID & "," & SupplierID & "")
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal ProductID As Long, ByVal SubCompanyID As Long, ByVal SupplierID As Long) As String
 Return "Oper_GetInPrice " & ProductID & "," & SubCompanyID & "," & SupplierID & ""

@@ -2,8 +2,7 @@ Namespace Oper
 Public Class GetRetailBill
 	Public Overloads Shared Function Exec(ByVal BillID As String) As ReturnResult
 		If TypeOf BillID Is String Then BillID = Replace(BillID, "'", "''")
-Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Oper_GetRetailBill '" & BillID & "'")
-		Return result
+		Return My.MyDB.GetDataOption().ExecuteSQL("Oper_GetRetailBill '" & BillID & "'")
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal BillID As String) As String
 		If TypeOf BillID Is String Then BillID = Replace(BillID, "'", "''")

@@ -1,8 +1,7 @@
 Namespace Oper
 Public Class GetRetailPrice
 	Public Overloads Shared Function Exec(ByVal ProductID As Long, ByVal SubCompanyID As Long, ByVal StoreRoomID As Long) As ReturnResult
-Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Oper_GetRetailPrice " & ProductID & "," & SubCompanyID & "," & StoreRoomID & "")
-		Return result
+		Return My.MyDB.GetDataOption().ExecuteSQL("Oper_GetRetailPrice " & ProductID & "," & SubCompanyID & "," & StoreRoomID & "")
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal ProductID As Long, ByVal SubCompanyID As Long, ByVal StoreRoomID As Long) As String
 Return "Oper_GetRetailPrice " & ProductID & "," & SubCompanyID & "," & StoreRoomID & ""

@@ -1,8 +1,7 @@
 Namespace Oper
 Public Class GetRetailPriceByMember
 	Public Overloads Shared Function Exec(ByVal SalesPromotionID As Long, ByVal ProductID As Long) As ReturnResult
-Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Oper_GetRetailPriceByMember " & SalesPromotionID & "," & ProductID & "")
-		Return result
+		Return My.MyDB.GetDataOption().ExecuteSQL("Oper_GetRetailPriceByMember " & SalesPromotionID & "," & ProductID & "")
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal SalesPromotionID As Long, ByVal ProductID As Long) As String
 Return "Oper_GetRetailPriceByMember " & SalesPromotionID & "," & ProductID & ""

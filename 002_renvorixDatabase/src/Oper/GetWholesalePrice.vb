@@ -1,8 +1,7 @@
 Namespace Oper
 Public Class GetWholesalePrice
 	Public Overloads Shared Function Exec(ByVal ProductID As Long, ByVal SubCompanyID As Long, ByVal StoreRoomID As Long, ByVal ClientID As Long) As ReturnResult
-Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Oper_GetWholesalePrice " & ProductID & "," & SubCompanyID & "," & StoreRoomID & "," & ClientID & "")
-		Return result
+		Return My.MyDB.GetDataOption().ExecuteSQL("Oper_GetWholesalePrice " & ProductID & "," & SubCompanyID & "," & StoreRoomID & "," & ClientID & "")
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal ProductID As Long, ByVal SubCompanyID As Long, ByVal StoreRoomID As Long, ByVal ClientID As Long) As String
 Return "Oper_GetWholesalePrice " & ProductID & "," & SubCompanyID & "," & StoreRoomID & "," & ClientID & ""

@@ -1,8 +1,7 @@
 Namespace Oper
 Public Class GetWholesaleReturnScale
 	Public Overloads Shared Function Exec(ByVal ProductID As Long, ByVal ClientID As Long, ByVal BillID As Long) As ReturnResult
-Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Oper_GetWholesaleReturnScale " & ProductID & "," & ClientID & "," & BillID & "")
-		Return result
+		Return My.MyDB.GetDataOption().ExecuteSQL("Oper_GetWholesaleReturnScale " & ProductID & "," & ClientID & "," & BillID & "")
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal ProductID As Long, ByVal ClientID As Long, ByVal BillID As Long) As String
 Return "Oper_GetWholesaleReturnScale " & ProductID & "," & ClientID & "," & BillID & ""

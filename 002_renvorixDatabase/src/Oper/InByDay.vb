@@ -2,8 +2,7 @@ Namespace Oper
 Public Class InByDay
 	Public Overloads Shared Function Exec(ByVal Year As Integer, ByVal Month As Integer, ByVal WhereString As String) As ReturnResult
 		If TypeOf WhereString Is String Then WhereString = Replace(WhereString, "'", "''")
-Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Oper_InByDay " & Year & "," & Month & ",'" & WhereString & "'")
-		Return result
+		Return My.MyDB.GetDataOption().ExecuteSQL("Oper_InByDay " & Year & "," & Month & ",'" & WhereString & "'")
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal Year As Integer, ByVal Month As Integer, ByVal WhereString As String) As String
 		If TypeOf WhereString Is String Then WhereString = Replace(WhereString, "'", "''")

@@ -4,8 +4,7 @@ Public Class InByMonth
 		If TypeOf RowFilter Is String Then RowFilter = Replace(RowFilter, "'", "''")
 If TypeOf BeginDate Is String Then BeginDate = Replace(BeginDate, "'", "''")
 If TypeOf EndDate Is String Then EndDate = Replace(EndDate, "'", "''")
-Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Oper_InByMonth '" & RowFilter & "','" & BeginDate & "','" & EndDate & "'")
-		Return result
+		Return My.MyDB.GetDataOption().ExecuteSQL("Oper_InByMonth '" & RowFilter & "','" & BeginDate & "','" & EndDate & "'")
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal RowFilter As String, ByVal BeginDate As String, ByVal EndDate As String) As String
 		If TypeOf RowFilter Is String Then RowFilter = Replace(RowFilter, "'", "''")

@@ -5,8 +5,7 @@ Public Class InDetailFromSaleOrder
 If TypeOf KeyName Is String Then KeyName = Replace(KeyName, "'", "''")
 If TypeOf PageIndexStr Is String Then PageIndexStr = Replace(PageIndexStr, "'", "''")
 If TypeOf PageSizeStr Is String Then PageSizeStr = Replace(PageSizeStr, "'", "''")
-Dim result As ReturnResult = My.MyDB.GetDataOption().ExecuteSQL("Oper_InDetailFromSaleOrder '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
-		Return result
+		Return My.MyDB.GetDataOption().ExecuteSQL("Oper_InDetailFromSaleOrder '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
 	End Function
 	Public Overloads Shared Function GetExecString(ByVal WhereString As String, ByVal KeyName As String, ByVal PageIndexStr As String, ByVal PageSizeStr As String) As String
 		If TypeOf WhereString Is String Then WhereString = Replace(WhereString, "'", "''")

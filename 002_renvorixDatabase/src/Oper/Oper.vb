@@ -215,7 +215,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const LastSupplierName As String = "LastSupplierName"
         ''' <summary>
-        ''' Table name with no summary. Update and delete text below embed the same name.
+        ''' Table name. Update and delete text below embed the same name.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "Oper_ProductInfo"
@@ -336,7 +336,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const TakeStockQuantity As String = "TakeStockQuantity"
         ''' <summary>
-        ''' Table name with no summary. Update and delete text below use the same name.
+        ''' Table name. Update and delete text below use the same name.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "Oper_ProductStockByStoreRoom"
@@ -403,7 +403,7 @@ Namespace Oper
         ''' </summary>
         Public Const GroupID As String = "GroupID"
         ''' <summary>
-        ''' Table name with no summary. It must match the statements below.
+        ''' Table name. It must match the statements below.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "Oper_PublishingCompany"
@@ -452,7 +452,7 @@ Namespace Oper
     ''' <remarks></remarks>
     Public Class RetailBill
         ''' <summary>
-        ''' Key column name. It has no summary.
+        ''' Key column name.
         ''' </summary>
         Public Const id As String = "id"
         ''' <summary>
@@ -466,7 +466,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const ClientID As String = "ClientID"
         ''' <summary>
-        ''' Column name with no summary. The value is the literal text used in SQL.
+        ''' Column name. The value is the literal text used in SQL.
         ''' </summary>
         Public Const OrderID As String = "OrderID"
         ''' <summary>
@@ -590,7 +590,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const Returns As String = "Returns"
         ''' <summary>
-        ''' Table name with no summary. The same text is embedded in the four statement builders
+        ''' Table name. The same text is embedded in the four statement builders
         ''' below.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
@@ -647,7 +647,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const BillID As String = "BillID"
         ''' <summary>
-        ''' Row key column. It has no summary.
+        ''' Row key column.
         ''' </summary>
         Public Const id As String = "id"
         ''' <summary>
@@ -696,7 +696,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const SupplierID As String = "SupplierID"
         ''' <summary>
-        ''' Table name with no summary. It matches the statement text below.
+        ''' Table name. It matches the statement text below.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "Oper_RetailDetail"
@@ -802,7 +802,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const Remark As String = "Remark"
         ''' <summary>
-        ''' Table name with no summary. The same name appears in the statements below.
+        ''' Table name. The same name appears in the statements below.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "Oper_SalesPromotion"
@@ -895,7 +895,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const Auditing As String = "Auditing"
         ''' <summary>
-        ''' Table name with no summary. It must match the statement text below.
+        ''' Table name. It must match the statement text below.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "Oper_TakeStock_Bill"
@@ -949,7 +949,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const BillID As String = "BillID"
         ''' <summary>
-        ''' Row key column. It has no summary.
+        ''' Row key column.
         ''' </summary>
         Public Const id As String = "id"
         ''' <summary>
@@ -993,7 +993,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const Depository As String = "Depository"
         ''' <summary>
-        ''' Table name with no summary. It matches the statements below.
+        ''' Table name. It matches the statements below.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "Oper_TakeStock_Detail"
@@ -1106,7 +1106,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const Remark As String = "Remark"
         ''' <summary>
-        ''' Table name with no summary. The same text is used in the statements below.
+        ''' Table name. The same text is used in the statements below.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "Oper_TakeStock_Record"
@@ -1154,7 +1154,7 @@ Namespace Oper
     ''' <remarks></remarks>
     Public Class WholesaleBill
         ''' <summary>
-        ''' Key column name. It has no summary.
+        ''' Key column name.
         ''' </summary>
         Public Const id As String = "id"
         ''' <summary>
@@ -1168,7 +1168,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const ClientID As String = "ClientID"
         ''' <summary>
-        ''' Column name with no summary. Its value is the literal SQL column.
+        ''' Column name. Its value is the literal SQL column.
         ''' </summary>
         Public Const OrderID As String = "OrderID"
         ''' <summary>
@@ -1272,7 +1272,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const DuiZhang As String = "DuiZhang"
         ''' <summary>
-        ''' Table name with no summary. It must match the statement text below.
+        ''' Table name. It must match the statement text below.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "Oper_WholesaleBill"
@@ -1322,11 +1322,11 @@ Namespace Oper
     ''' <remarks></remarks>
     Public Class WholesaleDetail
         ''' <summary>
-        ''' Column for the owning bill. It has no summary.
+        ''' Column for the owning bill.
         ''' </summary>
         Public Const BillID As String = "BillID"
         ''' <summary>
-        ''' Row key column. It has no summary.
+        ''' Row key column.
         ''' </summary>
         Public Const id As String = "id"
         ''' <summary>
@@ -1370,7 +1370,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const StoreRoomID As String = "StoreRoomID"
         ''' <summary>
-        ''' Column name with no summary. The value is the literal column text.
+        ''' Column name. The value is the literal column text.
         ''' </summary>
         Public Const SupplierID As String = "SupplierID"
         ''' <summary>
@@ -1399,7 +1399,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const DetailRemark As String = "DetailRemark"
         ''' <summary>
-        ''' Table name with no summary. It matches the statements below.
+        ''' Table name. It matches the statements below.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "Oper_WholesaleDetail"
@@ -1563,7 +1563,7 @@ Namespace Oper
     ''' <remarks></remarks>
     Public Class WholesaleOrderDetail
         ''' <summary>
-        ''' Column for the owning order bill. It has no summary.
+        ''' Column for the owning order bill.
         ''' </summary>
         Public Const BillID As String = "BillID"
         ''' <summary>
@@ -1770,7 +1770,7 @@ Namespace Oper
         ''' <remarks></remarks>
         Public Const id As String = "id"
         ''' <summary>
-        ''' Column for the owning validation bill. It has no summary.
+        ''' Column for the owning validation bill.
         ''' </summary>
         Public Const BillID As String = "BillID"
         ''' <summary>

@@ -1,7 +1,6 @@
 Namespace Sta
 Public Class ProductSaleByClient2
     Public Shared Function Exec(ByVal XSTJ As String, ByVal CPTJ As String, ByVal KHTJ As String, ByVal KeyName As String) As renvorix.ReturnResult
-        Dim sRT As renvorix.ReturnResult
         If XSTJ.GetType.Name = "String" Then
             XSTJ = Replace(XSTJ, "'", "''")
         End If
@@ -14,8 +13,7 @@ Public Class ProductSaleByClient2
         If KeyName.GetType.Name = "String" Then
             KeyName = Replace(KeyName, "'", "''")
         End If
-        sRT = My.MyDB.GetDataOption.ExecuteSQL("Sta_ProductSaleByClient2 '" & XSTJ & "','" & CPTJ & "','" & KHTJ & "','" & KeyName & "'")
-        Return sRT
+        Return My.MyDB.GetDataOption.ExecuteSQL("Sta_ProductSaleByClient2 '" & XSTJ & "','" & CPTJ & "','" & KHTJ & "','" & KeyName & "'")
     End Function
     Public Shared Function GetExecString(ByVal XSTJ As String, ByVal CPTJ As String, ByVal KHTJ As String, ByVal KeyName As String) As String
         If XSTJ.GetType.Name = "String" Then

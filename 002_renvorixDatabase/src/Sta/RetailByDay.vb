@@ -1,12 +1,10 @@
 Namespace Sta
 Public Class RetailByDay
     Public Shared Function Exec(ByVal WhereString As String) As renvorix.ReturnResult
-        Dim sRT As renvorix.ReturnResult
         If WhereString.GetType.Name = "String" Then
             WhereString = Replace(WhereString, "'", "''")
         End If
-        sRT = My.MyDB.GetDataOption.ExecuteSQL("Sta_RetailByDay '" & WhereString & "'")
-        Return sRT
+        Return My.MyDB.GetDataOption.ExecuteSQL("Sta_RetailByDay '" & WhereString & "'")
     End Function
     Public Shared Function GetExecString(ByVal WhereString As String) As String
         If WhereString.GetType.Name = "String" Then

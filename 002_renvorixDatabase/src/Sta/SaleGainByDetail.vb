@@ -1,7 +1,6 @@
 Namespace Sta
 Public Class SaleGainByDetail
     Public Shared Function Exec(ByVal WhereString As String, ByVal SaleForm As String, ByVal CBHSFS As String, ByVal KeyName As String, ByVal PageIndexStr As String, ByVal PageSizeStr As String) As renvorix.ReturnResult
-        Dim sRT As renvorix.ReturnResult
         If WhereString.GetType.Name = "String" Then
             WhereString = Replace(WhereString, "'", "''")
         End If
@@ -20,8 +19,7 @@ Public Class SaleGainByDetail
         If PageSizeStr.GetType.Name = "String" Then
             PageSizeStr = Replace(PageSizeStr, "'", "''")
         End If
-        sRT = My.MyDB.GetDataOption.ExecuteSQL("Sta_SaleGainByDetail '" & WhereString & "','" & SaleForm & "','" & CBHSFS & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
-        Return sRT
+        Return My.MyDB.GetDataOption.ExecuteSQL("Sta_SaleGainByDetail '" & WhereString & "','" & SaleForm & "','" & CBHSFS & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
     End Function
     Public Shared Function GetExecString(ByVal WhereString As String, ByVal SaleForm As String, ByVal CBHSFS As String, ByVal KeyName As String, ByVal PageIndexStr As String, ByVal PageSizeStr As String) As String
         If WhereString.GetType.Name = "String" Then

@@ -10,8 +10,7 @@ Public Class TakeStockDetailByProduct
         If KeyName.GetType.Name = "String" Then KeyName = Replace(KeyName, "'","''")
         If PageIndexStr.GetType.Name = "String" Then PageIndexStr = Replace(PageIndexStr, "'","''")
         If PageSizeStr.GetType.Name = "String" Then PageSizeStr = Replace(PageSizeStr, "'","''")
-        Dim option1 As renvorix.DataOption.SuperOption = My.MyDB.GetDataOption
-        Exec = option1.ExecuteSQL("Sta_TakeStockDetailByProduct '" & StoreRoomID & "','" & WhereString & "','" & OrderString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
+        Exec = My.MyDB.GetDataOption.ExecuteSQL("Sta_TakeStockDetailByProduct '" & StoreRoomID & "','" & WhereString & "','" & OrderString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
     End Function
     
     

@@ -8,8 +8,7 @@ Public Class WholesaleOrderDetailBySupplier
         If KeyName.GetType.Name = "String" Then KeyName = Replace(KeyName, "'","''")
         If PageIndexStr.GetType.Name = "String" Then PageIndexStr = Replace(PageIndexStr, "'","''")
         If PageSizeStr.GetType.Name = "String" Then PageSizeStr = Replace(PageSizeStr, "'","''")
-        Dim option1 As renvorix.DataOption.SuperOption = My.MyDB.GetDataOption
-        Exec = option1.ExecuteSQL("Sta_WholesaleOrderDetailBySupplier '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
+        Exec = My.MyDB.GetDataOption.ExecuteSQL("Sta_WholesaleOrderDetailBySupplier '" & WhereString & "','" & KeyName & "','" & PageIndexStr & "','" & PageSizeStr & "'")
     End Function
     
     

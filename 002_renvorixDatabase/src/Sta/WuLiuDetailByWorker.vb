@@ -7,8 +7,7 @@ Public Class WuLiuDetailByWorker
         If BeginDate.GetType.Name = "String" Then BeginDate = Replace(BeginDate, "'","''")
         If EndDate.GetType.Name = "String" Then EndDate = Replace(EndDate, "'","''")
         If WhereString.GetType.Name = "String" Then WhereString = Replace(WhereString, "'","''")
-        Dim option1 As renvorix.DataOption.SuperOption = My.MyDB.GetDataOption
-        Exec = option1.ExecuteSQL("Sta_WuLiuDetailByWorker '" & BeginDate & "','" & EndDate & "','" & WhereString & "'")
+        Exec = My.MyDB.GetDataOption.ExecuteSQL("Sta_WuLiuDetailByWorker '" & BeginDate & "','" & EndDate & "','" & WhereString & "'")
     End Function
     
     

@@ -76,7 +76,7 @@ Namespace WS
         ''' <remarks></remarks>
         Public Const JoinDate As String = "JoinDate"
         ''' <summary>
-        ''' Table name with no summary. It matches the statements below and is the WS_ table, not an
+        ''' Table name. It matches the statements below and is the WS_ table, not an
         ''' Oper_ one.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
@@ -192,7 +192,7 @@ Namespace WS
         ''' <remarks></remarks>
         Public Const ActualMoney As String = "ActualMoney"
         ''' <summary>
-        ''' Table name with no summary. It must equal the text in the statements below.
+        ''' Table name. It must equal the text in the statements below.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "WS_Order"
@@ -286,7 +286,7 @@ Namespace WS
         ''' <remarks></remarks>
         Public Const ProductID As String = "ProductID"
         ''' <summary>
-        ''' Table name with no summary. It matches the statements below.
+        ''' Table name. It matches the statements below.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "WS_Order_Detail"
@@ -414,7 +414,7 @@ Namespace WS
         ''' <remarks></remarks>
         Public Const PrintTimes As String = "PrintTimes"
         ''' <summary>
-        ''' Table name with no summary. It matches the statements below.
+        ''' Table name. It matches the statements below.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "WS_SaleBill"
@@ -463,7 +463,7 @@ Namespace WS
     ''' <remarks></remarks>
     Public Class SaleDetail
         ''' <summary>
-        ''' Row key column. It has no summary.
+        ''' Row key column.
         ''' </summary>
         Public Const id As String = "id"
         ''' <summary>
@@ -517,7 +517,7 @@ Namespace WS
         ''' <remarks></remarks>
         Public Const SupplierID As String = "SupplierID"
         ''' <summary>
-        ''' Table name with no summary. It matches the statements below.
+        ''' Table name. It matches the statements below.
         ''' </summary>
         Overloads Shared Function [ToString]() As String
             Return "WS_SaleDetail"
